@@ -1,0 +1,15 @@
+#!/bin/bash
+# Starts one program with its stand-ins: bash start.sh NNN [arguments]   (NNN: 001 002 003 004 005 009)
+# Every program is run by the toolbox stand-in, as the toolbox main screen would run it.
+source "$(dirname "$0")/stubs/env.sh" || exit 1
+part=$1
+shift
+case $part in
+    001) project=001_ECASCAN2Calibration/src/ECASCAN2Calibration.vbproj ;;
+    003) project=003_DTCLookup/src/DTCLookup.vbproj ;;
+    *) echo "usage: bash start.sh 001|003 [arguments]" >&2; exit 2 ;;
+esac
+dotnet build "$root/$project" -v q -nologo || exit 1
+dir=$(dirname "$root/$project")/bin/Debug/net48
+name=$(basename "$project")
+exec mono "$bin/programs/Toolbox.exe" "$dir/${name%.*}.exe" "$@"
