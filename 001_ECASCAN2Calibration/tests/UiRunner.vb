@@ -11,6 +11,8 @@ Public Class UiRunner
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>The button each message box is closed with.</summary>
     Public Answer As MsgBoxResult = MsgBoxResult.Ok
+    ''' <summary>Buttons for the next message boxes, in order; Answer once it is empty.</summary>
+    Public ReadOnly Answers As New Queue(Of MsgBoxResult)
     ''' <summary>Called on every timer tick with each open form that is not a message box.</summary>
     Public OnTick As Action(Of Form)
     Public Ticks As Integer
@@ -42,7 +44,7 @@ Public Class UiRunner
             If f.GetType().Name = "MessageBoxForm" Then
                 Dim fld As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Messages.Add(CStr(fld.GetValue(f)))
-                f.DialogResult = CType(Answer, DialogResult)
+                f.DialogResult = CType(If(Answers.Count > 0, Answers.Dequeue(), Answer), DialogResult)
             ElseIf OnTick IsNot Nothing Then
                 OnTick(f)
             End If
