@@ -12,6 +12,18 @@ Public Class frmDTCs
     ''' </summary>
     Private lstFaultBytes(68) As Byte    ' Holds list of DTCs reported from the ECU
 
+    ' The SPN and FMI of the selected fault, read by the double-click handler's help path
+    Private strSPN As String
+    Private strFMI As String
+    ' Freeze-frame values of the selected fault: speed (m/s), odometer (km), temperature (C, F)
+    Private hostSpeedFirstDec, hostSpeedLastDec As Double
+    Private odometerFreezeFirst, odometerFreezeLast As Double
+    Private tempFirstDec, tempLastDec As Integer
+    Private tempFirstF, tempLastF As Double
+    ' The same values in the chosen units, as shown
+    Private numericValueFHostFirstMile, numericValueFHostLastMile As Double
+    Private numericValueFirstFM, numericValueLastFM As Double
+
     Private Sub frmDTCs_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Dim inError As Boolean              ' Denotes whether a DTC was found in the known list of DTCs

@@ -122,7 +122,7 @@ Partial Class frmOnGuardMain
         '
         'DisplayToolStripMenuItem1
         '
-        Me.DisplayToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DiagnosticTroubleCodesToolStripMenuItem1, Me.MisalignmentAnglesToolStripMenuItem1, Me.ParameterDecoderToolStripMenuItem})
+        Me.DisplayToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DiagnosticTroubleCodesToolStripMenuItem1, Me.MisalignmentAnglesToolStripMenuItem1, Me.ParameterDecoderToolStripMenuItem, Me.RadarDisplayInfoToolStripMenuItem})
         Me.DisplayToolStripMenuItem1.Name = "DisplayToolStripMenuItem1"
         Me.DisplayToolStripMenuItem1.Size = New System.Drawing.Size(57, 20)
         Me.DisplayToolStripMenuItem1.Text = "&Display"
@@ -144,6 +144,8 @@ Partial Class frmOnGuardMain
         Me.ParameterDecoderToolStripMenuItem.Name = "ParameterDecoderToolStripMenuItem"
         Me.ParameterDecoderToolStripMenuItem.Size = New System.Drawing.Size(210, 22)
         Me.ParameterDecoderToolStripMenuItem.Text = "&Parameter Decoder"
+        Me.RadarDisplayInfoToolStripMenuItem.Name = "RadarDisplayInfoToolStripMenuItem"
+        Me.RadarDisplayInfoToolStripMenuItem.Text = "&Radar Display Information"
         '
         'OptionsToolStripMenuItem1
         '
@@ -598,5 +600,6 @@ Partial Class frmOnGuardMain
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Friend WithEvents MaintenanceManualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ParameterDecoderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RadarDisplayInfoToolStripMenuItem As New System.Windows.Forms.ToolStripMenuItem
 
 End Class

@@ -338,6 +338,29 @@ InitializationError:
         End If
     End Sub
 
+    ''' <summary>
+    ''' Blanks the production boxes and component states, and the globals Load appends the
+    ''' software version name and APAR text to, so a reload shows each once.
+    ''' </summary>
+    Private Function ClearMainFormInfo() As Boolean
+        txtSerialNum.Text = ""
+        txtDate.Text = ""
+        txtPartNum.Text = ""
+        txtSWVerName.Text = ""
+        txtAPAR.Text = ""
+        lblDrivelineRetState.Text = ""
+        lblEngineRetState.Text = ""
+        lblExhaustRetState.Text = ""
+        lblTransmissionType.Text = ""
+        gstrSWVerName = ""
+        gstrAPARVerNumber = ""
+        ClearMainFormInfo = True
+    End Function
+
+    Private Sub RadarDisplayInfoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadarDisplayInfoToolStripMenuItem.Click
+        frmRadarDisplayInfo.Show()
+    End Sub
+
     Private Sub ParameterDecoderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ParameterDecoderToolStripMenuItem.Click
         frmDecoder.Show()
     End Sub
