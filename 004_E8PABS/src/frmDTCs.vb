@@ -103,7 +103,7 @@ Private Sub frmDTCs_Load(ByVal sender As System.Object, ByVal e As System.EventA
         Status = Mid(lstStatus(Index), 2, 1)
         ' An odd low hex digit of the status byte marks the fault Active; an even one marks it
         ' Stored.
-        Illegal = Val(Status)
+        Illegal = Val("&H" & Status)
         If (Illegal And 1) = 0 Then
             lstStatusWord(Index) = "Stored"
             Stored = Stored + 1

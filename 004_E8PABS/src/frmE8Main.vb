@@ -537,4 +537,18 @@ Public Class frmE8Main
     Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label2.Click
 
     End Sub
+
+    ''' <summary>
+    ''' Empties the information and DTC boxes, the wheel speeds, and the globals Load appends to,
+    ''' so that a reload shows only what the unit now reports. Returns 0.
+    ''' </summary>
+    Private Function ClearMainFormInfo() As Integer
+        For Each Box As TextBox In New TextBox() {txtSystemConfig, txtSerialNum, txtDate, txtPartNum, txtSystemName, txtFeatures, _
+            txtNumDTCs, txtWarningLamp, TextBox1, TextBox2, TextBox3, TextBox4, TextBox5, TextBox6}
+            Box.Text = ""
+        Next
+        gstrPartNumber = ""
+        gstrSystemName = ""
+        Return 0
+    End Function
 End Class

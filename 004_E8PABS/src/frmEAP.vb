@@ -61,9 +61,8 @@ Public Class frmEAP
         lblMCPVRunTime.Text = ((TmpResponseData(4) * &H1000000) + (TmpResponseData(5) * &H10000) + (TmpResponseData(6) * &H100) + TmpResponseData(7)) & " sec"
         lblDryerRunTime.Text = ((TmpResponseData(8) * &H1000000) + (TmpResponseData(9) * &H10000) + (TmpResponseData(10) * &H100) + TmpResponseData(11))
         lblPurgeActivations.Text = ((TmpResponseData(12) * &H1000000) + (TmpResponseData(13) * &H10000) + (TmpResponseData(14) * &H100) + TmpResponseData(15))
-        ' Only a two-byte value is used here, from bytes 17 and 18; byte 16 is not read. For
-        ' example, 01 F4 gives 500 ltr.
-        lblMaxAirConsumption.Text = ((TmpResponseData(17) * &H100) + TmpResponseData(18)) & " ltr"
+        ' The last two of the 18 bytes are a two-byte value. For example, 01 F4 gives 500 ltr.
+        lblMaxAirConsumption.Text = ((TmpResponseData(16) * &H100) + TmpResponseData(17)) & " ltr"
     End Sub
 
 #End Region

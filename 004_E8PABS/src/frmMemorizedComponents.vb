@@ -14,7 +14,7 @@ Public Class frmMemorizedComponents
         Dim data(1) As Byte
         Dim iError As Integer = -1
 
-        iError = DLLFunctions.ReadDataByID(1, data(0), 3, &HA7)
+        iError = DLLFunctions.ReadDataByID(2, data(0), 3, &HA7)
         ' On a negative result the checkboxes keep their previous state.
         If (iError < 0) Then
 
