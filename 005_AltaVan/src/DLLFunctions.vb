@@ -31,6 +31,25 @@ Module DLLFunctions
     Public Declare Function SendKey4B Lib ".\J1939DIAG_UDS.dll" (ByVal nLen As Integer, ByRef bytes As Byte) As Integer
     Public Declare Function TesterPresent Lib ".\J1939DIAG_UDS.dll" () As Long
     Public Declare Function Disconnect Lib ".\J1939DIAG_UDS.dll" () As Integer
+    ''' <summary>
+    ''' The fault is named by its three DTC bytes as ReadAllFaults lists them. ReadStatusOfDTC
+    ''' fills reply with the DTC bytes, the status and the fault's extended data (occurrence
+    ''' counts); ReadFreezeFrame fills reply with the freeze frame of record bRecord (255: all).
+    ''' Both return the reply length.
+    ''' </summary>
+    Public Declare Function ReadStatusOfDTC Lib ".\J1939DIAG_UDS.dll" (ByVal bDTC0 As Byte, ByVal bDTC1 As Byte, ByVal bDTC2 As Byte, ByRef reply As Byte) As Integer
+    Public Declare Function ReadFreezeFrame Lib ".\J1939DIAG_UDS.dll" (ByVal bDTC0 As Byte, ByVal bDTC1 As Byte, ByVal bDTC2 As Byte, ByVal bRecord As Integer, ByRef reply As Byte) As Integer
+    ''' <summary>
+    ''' The request bytes are a PGN, least-significant byte first; this form fills up to
+    ''' nReplyLen bytes of the unit's reply.
+    ''' </summary>
+    Public Declare Function SendDMRequest Lib ".\J1939DIAG_UDS.dll" Alias "SendDMRequestReply" (ByVal Len As Integer, ByRef bytes As Byte, ByRef reply As Byte, ByVal nReplyLen As Integer) As Integer
+    Public Declare Function IOControl Lib ".\J1939DIAG_UDS.dll" (ByVal nLen As Integer, ByRef bytes As Byte, ByVal IDHigh As Byte, ByVal IDLow As Byte, ByVal bControl As Byte) As Integer
+    ''' <summary>
+    ''' request holds nLen bytes: the routine control type, the routine ID high and low, then any
+    ''' options. result receives the routine's result bytes; the return is their count.
+    ''' </summary>
+    Public Declare Function RoutineControl Lib ".\J1939DIAG_UDS.dll" (ByVal nLen As Integer, ByRef request As Byte, ByRef result As Byte) As Integer
 
 #End Region
 

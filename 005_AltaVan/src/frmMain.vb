@@ -1264,28 +1264,6 @@ EndSetMainParameterNumeric:
 
     End Function
 
-    Public Function ConvertDTCToSpnFmi(ByVal strDTC As String, ByRef SPN As Long, ByRef FMI As Integer)
-
-        'Given the DTC Data bytes, calculate SPN and FMI information.
-        Dim hByte, mByte, lByte As Integer
-        Dim zByte As Byte
-
-        strDTC = Mid(strDTC, 1, 6)
-        If InStr(6, strDTC, " ") > 0 Then
-            strDTC = "0" & strDTC
-        End If
-        hByte = CLng("&H" & Mid(strDTC, 1, 2))
-        mByte = CLng("&H" & Mid(strDTC, 3, 2))
-        lByte = CLng("&H" & Mid(strDTC, 5, 2))
-
-        FMI = (lByte And &H1F)
-        zByte = lByte And &HE0
-        zByte = zByte / 32
-
-        SPN = "&H" & Hex(zByte) & Hex(mByte).PadLeft(2, "0"c) & Hex(hByte).PadLeft(2, "0"c)
-
-    End Function
-
     Public Function ConvertSpnToSid(ByVal SPN As Long) As Long
 
         'For special ODX handling
@@ -1321,20 +1299,6 @@ EndSetMainParameterNumeric:
         Return SID
 
     End Function
-
-    Public Function CollItemExists(ByVal CollectionName As Collection, ByVal strMessage As String, ByRef blnExists As Boolean)
-
-        On Error GoTo ErrHandler
-        If VarType(CollectionName.Item(strMessage)) = VariantType.Integer Then
-            blnExists = True
-            Exit Function
-        End If
-
-ErrHandler:
-        blnExists = False
-
-    End Function
-
 
     Private Sub picExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picExit.Click
         Me.Close()

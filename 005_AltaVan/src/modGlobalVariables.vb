@@ -21,6 +21,11 @@ Module modGlobalVariables
     Public blnEEPROMFound As Boolean
     Public blnFileUsed As Boolean
     Public gsAdapterVendorName As String
+    Public gstrPartNumber As String
+    Public gstrSerialNumber As String
+    Public gstrSWVerName As String
+    Public gstrProdDate As String
+    Public numTries As Integer
     Public gsPath As String
     Public glConnSpeed As Long
     Public Const nDiagSessionDefault As Integer = 1 'Diag session default
@@ -204,11 +209,11 @@ Module modGlobalVariables
     ''' </summary>
     Public MWAddrList(75) As Address
     ''' <summary>
-    ''' Both error arrays have upper bound 162, which gives 163 slots each, and their Object
-    ''' elements accept any value.
+    ''' Both error arrays have upper bound 508, which gives 509 slots each, enough for the largest
+    ''' fault table of the programs sharing this module, and their Object elements accept any value.
     ''' </summary>
-    Public aryDTCErrors(162) As Object
-    Public aryExplainedErrors(162) As Object
+    Public aryDTCErrors(508) As Object
+    Public aryExplainedErrors(508) As Object
     ''' <summary>
     ''' The array starts with a single record, and the OEM rule functions index it by parameter, so
     ''' that index must lie within its current bounds.
