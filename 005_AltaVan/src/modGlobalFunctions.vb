@@ -81,4 +81,14 @@ ErrHandler:
         Return SendKey4B(4, keyBytes(0))
     End Function
 
+    ''' <summary>
+    ''' The antenna deviation of a raw two-byte value (signed, 0.01 degree a bit, high byte first)
+    ''' in degrees with two decimals: &amp;H012C gives "3.00", &amp;HFF9C gives "-1.00". The caller adds
+    ''' the degree sign.
+    ''' </summary>
+    Public Function CalcAngleDeviation(ByVal raw As Long) As String
+        If raw >= &H8000 Then raw = raw - &H10000
+        Return (raw * 0.01).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
+    End Function
+
 End Module
