@@ -15,7 +15,8 @@ namespace Dorvodor.Registration.Common
 			Download,
 			CurrentVersion,
 			PreviousVersion,
-			Install
+			Install,
+			Data
 		}
 
 		public const string ConfigFileName = "config.xml";
@@ -79,6 +80,9 @@ namespace Dorvodor.Registration.Common
 				case Folder.Install:
 					return "Install";
 
+				case Folder.Data:
+					return "Data";
+
 				default:
 					return string.Empty;
 			}
@@ -116,6 +120,9 @@ namespace Dorvodor.Registration.Common
 
 				case Folder.Install:
 					return GetFolderPath(Folder.CurrentVersion);
+
+				case Folder.Data:
+					return Path.Combine(GetFolderPath(Folder.App), folderName);
 
 				default:
 					return string.Empty;

@@ -3,17 +3,18 @@ using System.IO;
 using System.Linq;
 using System.Net;
 using Microsoft.Win32;
-using Dorvodor.Registration.API;
+using System.Web.Services.Protocols;
+using Dorvodor.Registration.Common;
 using Dorvodor.Registration.Registration;
 
-namespace Dorvodor.Registration.Common
+namespace Dorvodor.Registration.API
 {
     //======================================================================================
     //======================================================================================
-    internal class Update: IDisposable
+    public class SoftwareUpdateAccess: IDisposable
     {
-        static private Update instance = new Update();
-        public static Update Instance { get { return instance; } }
+        static private SoftwareUpdateAccess instance = new SoftwareUpdateAccess();
+        public static SoftwareUpdateAccess Instance { get { return instance; } }
 
         private readonly UpdateParameters updateParameters;
         volatile private bool cancel;
@@ -39,6 +40,7 @@ namespace Dorvodor.Registration.Common
 
         //--------------------------------------------------------------------------------------
         public bool MajorUpgradeAvailable { get { return majorUpgradeAvailable == true; } }
+        public bool InstallHasStarted { get { return install.InstallIsInProgress; } }
 
 
 
@@ -47,7 +49,7 @@ namespace Dorvodor.Registration.Common
         //--------------------------------------------------------------------------------------
         // Construction / Destruction
         //--------------------------------------------------------------------------------------
-        private Update()
+        private SoftwareUpdateAccess()
         {
             updateParameters = new UpdateParameters();
             softwareDownloader = new Download();
@@ -64,7 +66,7 @@ namespace Dorvodor.Registration.Common
 
 
         //--------------------------------------------------------------------------------------
-        ~Update()
+        ~SoftwareUpdateAccess()
         {
             Dispose(false);
         }
@@ -152,11 +154,19 @@ namespace Dorvodor.Registration.Common
         {
             cancel = false;
 
-            if (CheckServerForNewVersionAvailable(mustBeRegistered))
+            try
             {
-                UpdateAction = StartDownload;
+                if (CheckServerForNewVersionAvailable(mustBeRegistered))
+                {
+                    UpdateAction = StartDownload;
 
-                return new UpdateResult(UpdateResult.UpdateResultCode.ReadyToDownload);
+                    return new UpdateResult(UpdateResult.UpdateResultCode.ReadyToDownload);
+                }
+            }
+            catch (SoapException)
+            {
+                // The registration service refused the check
+                return new UpdateResult(UpdateResult.UpdateResultCode.Fail);
             }
 
             if (CheckLocalDiskForNewVersionAvailable())
@@ -420,7 +430,7 @@ namespace Dorvodor.Registration.Common
                 return 0;
             }
 
-            if (firstVersion.Major >= secondVersion.Major && firstVersion.Minor > secondVersion.Minor)
+            if (firstVersion.Major > secondVersion.Major || (firstVersion.Major == secondVersion.Major && firstVersion.Minor > secondVersion.Minor))
             {
                 return 1;
             }
