@@ -54,9 +54,11 @@ Partial Module modGlobalFunctions
     Public Function Fn_ReadNumberOfDTCs() As Integer
         Dim Faults(17 * 4) As Byte
         Dim NumFaults As Integer = ReadAllFaults(UBound(Faults), Faults(0))
+        Dim Active As Integer = 0
         If NumFaults < 0 Then Return NumFaults
         For i As Integer = 0 To NumFaults - 1
-            If (Faults(i * 4 + 3) And 1) = 1 Then Fn_ReadNumberOfDTCs += 1
+            If (Faults(i * 4 + 3) And 1) = 1 Then Active += 1
         Next
+        Return Active
     End Function
 End Module

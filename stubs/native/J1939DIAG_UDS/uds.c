@@ -176,7 +176,7 @@ int Connect(int nLen, const char *sVendorName, int nSpeed, int nMode)
     if (!sVendorName || !*sVendorName || load_unit() < 0) return -1;
     uds.connected = 1;
     uds.session = 1;
-    return 0;
+    return nSpeed;   /* the connection speed (kbit/s), which 004 shows as "250k Baud" */
 }
 
 int Disconnect(void)

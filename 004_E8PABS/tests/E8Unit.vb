@@ -1,0 +1,42 @@
+Imports System.Threading
+Imports E8_PABS
+
+''' <summary>
+''' Runs 004's screens against the E8 unit of the J1939DIAG_UDS stand-in (stubs/units/e8.txt): the
+''' toolbox's mutex and vendor are in place, the main screen is open (it connects and polls), and
+''' Pump lets the screens' timers run.
+''' </summary>
+Module E8Unit
+    Friend Const VendorKey As String = "HKEY_CURRENT_USER\Software\Solmeza MIRABEX\Solmeza MIRABEX PC Diagnostics\"
+
+    ''' <summary>Opens the main screen on the unit (or on a unit file given as a path) and runs body.</summary>
+    Friend Function WithMain(ByVal body As Action(Of frmE8Main, UiRunner), Optional ByVal unit As String = "e8") As UiRunner
+        Dim ui As New UiRunner
+        Environment.SetEnvironmentVariable("J1939DIAG_UDS_UNIT", unit)
+        My.Computer.Registry.SetValue(VendorKey, "Vendor", "Stand-in adapter")
+        ui.Run(Sub()
+                   Using main As New frmE8Main
+                       main.Show()
+                       body(main, ui)
+                       For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot main).ToList()
+                           f.Close()
+                       Next
+                   End Using
+               End Sub)
+        Return ui
+    End Function
+
+    ''' <summary>Runs the message loop for ms milliseconds, so timers tick.</summary>
+    Friend Sub Pump(ByVal ms As Integer)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        Do While Now < until
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>The open form of type T (the screens open their default instances).</summary>
+    Friend Function Open(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().First()
+    End Function
+End Module
