@@ -31,7 +31,7 @@ static class Program
         Console.WriteLine("{0}: {1} file(s)", call, updateFiles.Count);
         foreach (ToolboxUpdateFile file in updateFiles)
         {
-            Console.WriteLine("  {0}\\{1} ({2}){3}", file.Destination, file.Filename, file.ModifiedDate,
+            Console.WriteLine("  {0} (destination '{1}', modified {2}){3}", file.Filename, file.Destination, file.ModifiedDate,
                 file.Error == null ? "" : " failed: " + file.Error.Message);
         }
     }
