@@ -35,6 +35,19 @@ Module E8Unit
         Loop
     End Sub
 
+    ''' <summary>
+    ''' An OnTick handler that answers the save dialog dlg with the file path (Mono's dialog
+    ''' holds the name box and the Save button as fields).
+    ''' </summary>
+    Friend Function SaveAs(ByVal dlg As FileDialog, ByVal path As String) As Action(Of Form)
+        Return Sub(f)
+                   If f.GetType().Name <> "DialogForm" Then Return
+                   Dim field = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dlg)
+                   CType(field("fileNameComboBox"), ComboBox).Text = path
+                   CType(field("openSaveButton"), Button).PerformClick()
+               End Sub
+    End Function
+
     ''' <summary>The open form of type T (the screens open their default instances).</summary>
     Friend Function Open(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().First()

@@ -3,8 +3,7 @@
  * says tractor ABS (byte 0 = 8), E8 (byte 2 = 3).
  * - Its outputs IO control (identifier 0002, byte 0: relay 01, ABS lamp 08, ATC lamp 10, trailer
  *   warning lamp 20) switches the lamps it reports: EBC1 (PGN 61441) byte 6 bits 5-6 and 7-8,
- *   byte 8 bits 7-8, and the warning lamp identifier D040 (byte 1 bit 7).
- * - Clearing the EAP accumulators (routine 01 00 07) zeroes the EAP counters 312A-312E. */
+ *   byte 8 bits 7-8, and the warning lamp identifier D040 (byte 1 bit 7). */
 #include "uds.h"
 #include <string.h>
 
@@ -27,13 +26,8 @@ static long e8_hook(const char *entry, int n, uint8_t *in, uint8_t *out, unsigne
         }
         if ((lamp = uds_find(UDS_DID, 0xD040)) && lamp->len >= 2)
             lamp->data[1] = (uint8_t)((lamp->data[1] & 0x7F) | (in[0] & 0x08 ? 0x80 : 0));
-    } else if (!strcmp(entry, "RoutineControl") && n == 3 && in[0] == 1 && in[1] == 0 && in[2] == 7) {
-        for (unsigned did = 0x312A; did <= 0x312E; did++) {
-            uds_record *r = uds_find(UDS_DID, did);
-            if (r) memset(r->data, 0, r->len);
-        }
     }
-    return UDS_PASS;   /* the generic behaviour follows: stores the outputs, answers the routine */
+    return UDS_PASS;   /* the generic behaviour follows: it stores the outputs */
 }
 
 __attribute__((constructor)) static void e8_init(void)
