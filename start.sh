@@ -7,6 +7,7 @@ shift
 case $part in
     001) project=001_ECASCAN2Calibration/src/ECASCAN2Calibration.vbproj ;;
     003) project=003_DTCLookup/src/DTCLookup.vbproj ;;
+    004) project=004_E8PABS/src/E8PABS.vbproj; export J1939DIAG_UDS_UNIT="${J1939DIAG_UDS_UNIT:-e8}" ;;
     009) project=009_OnGuardNextGen/src/OnGuardNextGen.vbproj; export J1939DIAG_UDS_UNIT="${J1939DIAG_UDS_UNIT:-onguard}" ;;
     *) echo "usage: bash start.sh 001|003 [arguments]" >&2; exit 2 ;;
 esac
