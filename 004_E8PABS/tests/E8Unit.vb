@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Threading
 Imports E8_PABS
 
@@ -24,6 +25,22 @@ Module E8Unit
                    End Using
                End Sub)
         Return ui
+    End Function
+
+    ''' <summary>
+    ''' Registers exe under App Paths as a script that leaves a mark when run; returns the mark's
+    ''' path. App Paths (HKLM) moves to a folder of these tests, apart from the toolbox stand-in's.
+    ''' </summary>
+    Friend Function FakeProgram(ByVal exe As String) As String
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "e8tests", exe)
+        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(Path.GetTempPath(), "e8tests", "registry"))
+        Directory.CreateDirectory(dir)
+        Dim mark As String = Path.Combine(dir, "started")
+        File.Delete(mark)
+        File.WriteAllText(Path.Combine(dir, exe), "#!/bin/sh" & vbLf & "touch '" & mark & "'" & vbLf)
+        Process.Start("chmod", "+x '" & Path.Combine(dir, exe) & "'").WaitForExit()
+        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\App Paths\" & exe, "Path", dir)
+        Return mark
     End Function
 
     ''' <summary>Runs the message loop for ms milliseconds, so timers tick.</summary>

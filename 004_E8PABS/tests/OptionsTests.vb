@@ -6,7 +6,7 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub AdapterSelectionReloadsThenExitAndClose()
-        Dim mark As String = StartTests.FakeProgram("Adapter_Selection.exe")
+        Dim mark As String = FakeProgram("Adapter_Selection.exe")
         Dim reloaded As String() = Nothing, exited As Boolean, linked As Integer
         Assert.Empty(WithMain(Sub(main, r)
                                   main.AdapterSelectionToolStripMenuItem1.PerformClick()

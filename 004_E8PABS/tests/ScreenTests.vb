@@ -32,7 +32,8 @@ Public Class ScreenTests
                                   f.Button2.PerformClick()
                                   after = boxes.Select(Function(c) c.Checked).ToArray()
                                   ' Options › Reset Memorized Components (hidden) sends the same routine.
-                                  DLLFunctions.WriteDataByID(2, New Byte() {&H41, &H24}(0), 3, &HA7)
+                                  Dim memorized As Byte() = {&H41, &H24}
+                                  Assert.Equal(2, DLLFunctions.WriteDataByID(2, memorized(0), 3, &HA7))
                                   main.ResetMemorizedComponentsToolStripMenuItem.PerformClick()
                                   hidden = Unit(2, 3, &HA7)
                               End Sub).Messages)

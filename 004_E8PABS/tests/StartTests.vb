@@ -3,20 +3,6 @@ Imports System.Threading
 Imports E8_PABS
 
 Public Class StartTests
-    Private Const AppPathsKey As String = "HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\App Paths\"
-
-    ''' <summary>Registers exe under App Paths as a script that leaves a mark when run; returns the mark's path.</summary>
-    Friend Shared Function FakeProgram(ByVal exe As String) As String
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "e8tests-" & exe)
-        Directory.CreateDirectory(dir)
-        Dim mark As String = Path.Combine(dir, "started")
-        File.Delete(mark)
-        File.WriteAllText(Path.Combine(dir, exe), "#!/bin/sh" & vbLf & "touch '" & mark & "'" & vbLf)
-        Process.Start("chmod", "+x '" & Path.Combine(dir, exe) & "'").WaitForExit()
-        My.Computer.Registry.SetValue(AppPathsKey & exe, "Path", dir)
-        Return mark
-    End Function
-
     ''' <summary>A copy of the E8 unit file with another system configuration (F1F4).</summary>
     Private Shared Function UnitWithConfig(ByVal config As String) As String
         Dim unit As String = Path.Combine(Path.GetTempPath(), "e8-config.txt")
