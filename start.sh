@@ -6,6 +6,7 @@ part=$1
 shift
 case $part in
     001) project=001_ECASCAN2Calibration/src/ECASCAN2Calibration.vbproj ;;
+    002) project=002_EBSDiagnostics/src/EBSDiagnostics.vbproj; export J1939DIAG_UDS_UNIT="${J1939DIAG_UDS_UNIT:-ebs}" ;;
     003) project=003_DTCLookup/src/DTCLookup.vbproj ;;
     004) project=004_E8PABS/src/E8PABS.vbproj; export J1939DIAG_UDS_UNIT="${J1939DIAG_UDS_UNIT:-e8}" ;;
     009) project=009_OnGuardNextGen/src/OnGuardNextGen.vbproj; export J1939DIAG_UDS_UNIT="${J1939DIAG_UDS_UNIT:-onguard}" ;;

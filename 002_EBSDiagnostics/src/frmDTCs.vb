@@ -12,6 +12,8 @@ Public Class frmDTCs
     Dim lstStatus() As String
     Dim lstStatusWord() As String
     Dim Key As Integer
+    Dim strSPN As String
+    Dim strFMI As String
 
     Private Sub frmDTCs_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dataLineNum As Integer
@@ -137,7 +139,7 @@ Public Class frmDTCs
     ''' </summary>
     Private Sub ListDTCs_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListDTCs.SelectedIndexChanged
         Dim tabnumber1 As Integer, tabnumber2 As Integer, tabnumber3 As Integer
-        Dim DTCIn As String, fmiStr As String, strStatus As String, Key As String
+        Dim DTCIn As String, fmiStr As String, Key As String
 
         DTCIn = ListDTCs.Text
 
@@ -149,13 +151,13 @@ Public Class frmDTCs
         tabnumber1 = InStrRev(DTCIn, vbTab) ' Second TAB
         tabnumber2 = InStrRev(DTCIn, vbTab & vbTab, tabnumber1) ' First TAB 
         tabnumber3 = InStrRev(DTCIn, vbTab & vbTab, tabnumber2)
-        strStatus = Mid(DTCIn, tabnumber2 + 2, tabnumber1 - (tabnumber2 + 2)) ' FMI
+        strFMI = Mid(DTCIn, tabnumber2 + 2, tabnumber1 - (tabnumber2 + 2)) ' FMI
 
         ' strSPN is not local here; the double-click handler reads it.
         strSPN = Mid(DTCIn, tabnumber3 + 2, tabnumber2 - (tabnumber3 + 2))
         ' The FMI is padded to two characters to match the key shape built at load.
-        If Len(strStatus) = 1 Then strStatus = "0" & strStatus
-        Key = fmiStr & strStatus
+        If Len(strFMI) = 1 Then strFMI = "0" & strFMI
+        Key = fmiStr & strFMI
 
         ' Collection.Item throws for a missing key, which lands in the Catch.
         Try

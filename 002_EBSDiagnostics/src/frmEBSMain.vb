@@ -321,6 +321,20 @@ L0:
         Me.SendToBack()
     End Sub
 
+    ''' <summary>
+    ''' Empties the seven read-only boxes that Load fills.
+    ''' </summary>
+    Private Function ClearMainFormInfo() As Boolean
+        txtEcuPartNum.Text = ""
+        txtEcuSerialNum.Text = ""
+        txtEcuManufacDate.Text = ""
+        txtVehicleConfig.Text = ""
+        txtEbsVehicleMod.Text = ""
+        txtEbsSWNum.Text = ""
+        txtEbsSWVer.Text = ""
+        Return True
+    End Function
+
     Private Sub ClearMemoryBitsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearMemoryBitsToolStripMenuItem.Click
         frmClearMemoryBits.Show()
     End Sub
