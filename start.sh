@@ -9,6 +9,8 @@ case $part in
     002) project=002_EBSDiagnostics/src/EBSDiagnostics.vbproj; export J1939DIAG_UDS_UNIT="${J1939DIAG_UDS_UNIT:-ebs}" ;;
     003) project=003_DTCLookup/src/DTCLookup.vbproj ;;
     004) project=004_E8PABS/src/E8PABS.vbproj; export J1939DIAG_UDS_UNIT="${J1939DIAG_UDS_UNIT:-e8}" ;;
+    005) project=005_AltaVan/src/AltaVan.vbproj; export J1939DIAG_UDS_UNIT="${J1939DIAG_UDS_UNIT:-altavan}"
+         set -- "$(realpath -m "${1:-}");${2:-}" ;;   # one argument: "<PAR file>;<client code>"
     009) project=009_OnGuardNextGen/src/OnGuardNextGen.vbproj; export J1939DIAG_UDS_UNIT="${J1939DIAG_UDS_UNIT:-onguard}" ;;
     *) echo "usage: bash start.sh 001|003 [arguments]" >&2; exit 2 ;;
 esac

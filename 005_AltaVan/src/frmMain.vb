@@ -646,6 +646,7 @@ ErrHandler:
                                 i = ParsePARFileData()
                                 If i = 0 Then
                                     ListStatus.Items.Add("Errors parsing the Aftermarket Programming configuration file. (Error: A1)")
+                                    blnProgramSuccessful = False
                                 Else
                                     If i = 2 Then
                                         ListStatus.Items.Add("No parameters were found in the Aftermarket Programming configuration file. (Error: A2)")
@@ -682,13 +683,13 @@ ErrHandler:
 
                                         'Throw an error if a part number is not found
                                         If Not blnPartNumberFound Then
-                                            ListStatus.Items.Add("Part number is missing from the Aftermarket Programming configuration file. (Error: A3)" & gstrOnTracHelp)
+                                            ListStatus.Items.Add("Part number is missing from the Aftermarket Programming configuration file. (Error: A3)" & gstrValsaNorHelp)
                                             GoTo JumpToFail
                                         End If
 
 
                                         If Not blnVINFound Then
-                                            ListStatus.Items.Add("VIN not found in the Aftermarket Programming configuration file. (Error: A4)" & gstrOnTracHelp)
+                                            ListStatus.Items.Add("VIN not found in the Aftermarket Programming configuration file. (Error: A4)" & gstrValsaNorHelp)
                                             blnProgramSuccessful = False
                                         Else
 
@@ -708,7 +709,7 @@ ErrHandler:
                                                 Next i
                                                 ListStatus.Items.Add("VIN read from engine: " & " " & strVINEng)
                                                 If Not gstrVINfromPAR = strVINEng Then
-                                                    ListStatus.Items.Add("This Aftermarket Programming file does not work for this vehicle. (Error: B10)" & gstrOnTracHelp)
+                                                    ListStatus.Items.Add("This Aftermarket Programming file does not work for this vehicle. (Error: B10)" & gstrValsaNorHelp)
                                                     blnProgramSuccessful = False
                                                     GoTo JumpToEnd
                                                 End If
@@ -746,7 +747,7 @@ ErrHandler:
                                                     If k = 0 Then Exit For
                                                 Next i
                                                 If k = 0 Then
-                                                    ListStatus.Items.Add("Parameter Incompatibility. (Error: B17)" & gstrOnTracHelp)
+                                                    ListStatus.Items.Add("Parameter Incompatibility. (Error: B17)" & gstrValsaNorHelp)
                                                 Else
 
                                                     lblLiveStatus.Text = "Reading ECU data..."

@@ -1271,9 +1271,6 @@ Module modParamRules
             x = x - 1
         End If
 
-
-        x = x - 1
-
         x = x + 1
         MWAddrList(x).AddrHOB = &H0
         MWAddrList(x).AddrLOB = &HE5
@@ -1987,6 +1984,28 @@ Module modParamRules
         ReDim Preserve MWAddrList(x)
 
 
+    End Sub
+
+    ' True when two tire sizes (revolutions per mile) differ by less than 14% of the first
+    Public Function LessThan14PercentDiff(ByVal TireSize1 As Integer, ByVal TireSize2 As Integer) As Boolean
+        Return Math.Abs(TireSize1 - TireSize2) < TireSize1 * 0.14
+    End Function
+
+    ' Tire rolling circumference in mm from revolutions per mile (1 mile = 1609344 mm); the
+    ' inverse of the revolutions per mile frmMain calculates from the stored circumference
+    Public Function TireSizeRPMtoMM(ByVal RevsPerMile As Integer) As Double
+        Return 1609344 / RevsPerMile
+    End Function
+
+    ' Inches to whole millimetres
+    Public Function ConvertInchesToMM(ByVal Inches As Integer) As Integer
+        Return CInt(Inches * 25.4)
+    End Function
+
+    ' Splits a wheelbase value into its low and high order bytes
+    Public Sub SplitWBtoByteValues(ByVal Value As Integer, ByRef LOB As Integer, ByRef HOB As Integer)
+        HOB = Value \ 256
+        LOB = Value Mod 256
     End Sub
 
 End Module

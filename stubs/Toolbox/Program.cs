@@ -49,9 +49,17 @@ static class Program
                 ApplicationBase = Path.GetDirectoryName(exe),
                 ConfigurationFile = exe + ".config",
             });
+            // The program reads its command line as its own process would have it: exe, arguments.
+            string[] line = new string[args.Length];
+            line[0] = exe;
+            Array.Copy(rest, 0, line, 1, rest.Length);
+            mono_runtime_set_main_args(line.Length, line);
             return domain.ExecuteAssembly(exe, rest);
         }
     }
+
+    [System.Runtime.InteropServices.DllImport("__Internal")]
+    static extern int mono_runtime_set_main_args(int argc, string[] argv);
 
     static void Register(string exe, string folder)
     {
