@@ -45,6 +45,7 @@ Public Class AltaVanTests
             If i < 0 Then lines.Add(r) Else lines(i) = r
         Next
         Dim file As String = Path.Combine(Dir, name)
+        IO.File.Delete(Path.ChangeExtension(file, ".4e"))     ' left by an earlier run
         Using des As New DESCryptoServiceProvider With {.Key = Encoding.ASCII.GetBytes("KEY_HERE"), .IV = Encoding.ASCII.GetBytes("IV_HERE_")},
               cs As New CryptoStream(IO.File.Create(file), des.CreateEncryptor, CryptoStreamMode.Write)
             Dim bytes As Byte() = Encoding.ASCII.GetBytes(String.Join(vbCrLf, lines) & vbCrLf)
