@@ -5,7 +5,7 @@ source "$(dirname "$0")/stubs/env.sh" || exit 1
 part=$1
 shift
 case $part in
-    001) project=001_ECASCAN2Calibration/src/ECASCAN2Calibration.vbproj ;;
+    001) project=001_ECASCAN2Calibration/src/ECASCAN2Calibration.vbproj; export J1939DIAG_UNIT="${J1939DIAG_UNIT:-$root/stubs/units/ecas_can2.txt}" ;;
     002) project=002_EBSDiagnostics/src/EBSDiagnostics.vbproj; export J1939DIAG_UDS_UNIT="${J1939DIAG_UDS_UNIT:-ebs}" ;;
     003) project=003_DTCLookup/src/DTCLookup.vbproj ;;
     004) project=004_E8PABS/src/E8PABS.vbproj; export J1939DIAG_UDS_UNIT="${J1939DIAG_UDS_UNIT:-e8}" ;;

@@ -69,6 +69,7 @@ Partial Public Class frmCalibrate
                     If ProductionData.sProductNumber <> "4461703000" Then
                         ' Warn the user and exit
                         MsgBox("A 24V ECU is connected." + Chr(13) + "" + Chr(13) + "Please perform calibration within the diagnostics software.")
+                        Me.Enabled = True
                         Return -1
                     End If
 
