@@ -112,7 +112,7 @@ int Connect(int nLen, const char *sVendorName, int nSpeed, int nMode)
 {
     int rc;
     (void)nMode;
-    if (!sVendorName || nLen != (int)strlen(sVendorName) || nSpeed != 250) return BAD_PARAMETER;
+    if (!sVendorName || nLen <= 0 || nSpeed != 250) return BAD_PARAMETER;
     if ((rc = load_unit()) < 0) return rc;
     srand((unsigned)time(NULL));
     connected = 1;
