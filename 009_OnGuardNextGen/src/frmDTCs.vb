@@ -239,8 +239,8 @@ Public Class frmDTCs
         ' branch runs, and none of the values below is computed here.
         If SWPartNumberVerifier = "2460677002" Then   'rel 7
             'speed for the first occurrence of the fault
-            hostSpeedFirstLSB = Hex(freezeFrame(12))
-            hostSpeedFirstMSB = Hex(freezeFrame(13))
+            hostSpeedFirstLSB = Hex(freezeFrame(12)).PadLeft(2, "0"c)
+            hostSpeedFirstMSB = Hex(freezeFrame(13)).PadLeft(2, "0"c)
             'now concatenate hostSpeedFirstHex
             hostSpeedFirstHex = hostSpeedFirstLSB & hostSpeedFirstMSB
             ' The two bytes are joined as hex text with the byte named LSB first, so it supplies
@@ -249,10 +249,10 @@ Public Class frmDTCs
             hostSpeedFirstDec = Convert.ToInt32(hostSpeedFirstHex, 16) * 0.01
 
             'now the odometer for the first occurrence of the fault
-            odometerFreezeFirstLSB = Hex(freezeFrame(20))
-            odometerFreezeFirstMSB = Hex(freezeFrame(21))
-            odometerFreezeSecondLSB = Hex(freezeFrame(22))
-            odometerFreezeSecondMSB = Hex(freezeFrame(23))
+            odometerFreezeFirstLSB = Hex(freezeFrame(20)).PadLeft(2, "0"c)
+            odometerFreezeFirstMSB = Hex(freezeFrame(21)).PadLeft(2, "0"c)
+            odometerFreezeSecondLSB = Hex(freezeFrame(22)).PadLeft(2, "0"c)
+            odometerFreezeSecondMSB = Hex(freezeFrame(23)).PadLeft(2, "0"c)
             'now concatenate odometerFreezeFirstHex
             odometerFreezeFirstHex = odometerFreezeFirstLSB & odometerFreezeFirstMSB & odometerFreezeSecondLSB & odometerFreezeSecondMSB
             ' Each count is 5 m, and the next line turns metres into km. Example: 200000 counts
@@ -268,17 +268,17 @@ Public Class frmDTCs
             tempFirstF = (tempFirstDec * 9 / 5 + 32)
 
             'speed for the last occurrence of the fault
-            hostSpeedLastLSB = Hex(freezeFrame(58))
-            hostSpeedLastMSB = Hex(freezeFrame(59))
+            hostSpeedLastLSB = Hex(freezeFrame(58)).PadLeft(2, "0"c)
+            hostSpeedLastMSB = Hex(freezeFrame(59)).PadLeft(2, "0"c)
             'now concatenate hostSpeedLastHex
             hostSpeedLastHex = hostSpeedLastLSB & hostSpeedLastMSB
             hostSpeedLastDec = Convert.ToInt32(hostSpeedLastHex, 16) * 0.01
 
             'now the odometer for the last occurrence of the fault
-            odometerFreezeLastLSB = Hex(freezeFrame(66))
-            odometerFreezeLastMSB = Hex(freezeFrame(67))
-            odometerFreezeThirdLSB = Hex(freezeFrame(68))
-            odometerFreezeThirdMSB = Hex(freezeFrame(69))
+            odometerFreezeLastLSB = Hex(freezeFrame(66)).PadLeft(2, "0"c)
+            odometerFreezeLastMSB = Hex(freezeFrame(67)).PadLeft(2, "0"c)
+            odometerFreezeThirdLSB = Hex(freezeFrame(68)).PadLeft(2, "0"c)
+            odometerFreezeThirdMSB = Hex(freezeFrame(69)).PadLeft(2, "0"c)
             'now concatenate odometerFreezeLastHex
             odometerFreezeLastHex = odometerFreezeLastLSB & odometerFreezeLastMSB & odometerFreezeThirdLSB & odometerFreezeThirdMSB
             odometerFreezeLastDec = Convert.ToInt32(odometerFreezeLastHex, 16) * 5
@@ -292,21 +292,21 @@ Public Class frmDTCs
         ElseIf SWPartNumberVerifier = "2460671262" Or SWPartNumberVerifier = "2460671602" Then  'rel 6
 
             'now the odometer for the first occurrence of the fault
-            odometerFreezeFirstLSB = Hex(freezeFrame(11))
+            odometerFreezeFirstLSB = Hex(freezeFrame(11)).PadLeft(2, "0"c)
             ' Same scaling as the branch above, but the odometer comes before the speed and the
             ' offsets differ. First-occurrence data ends at byte 33 and last-occurrence data at
             ' byte 79.
-            odometerFreezeFirstMSB = Hex(freezeFrame(12))
-            odometerFreezeSecondLSB = Hex(freezeFrame(13))
-            odometerFreezeSecondMSB = Hex(freezeFrame(14))
+            odometerFreezeFirstMSB = Hex(freezeFrame(12)).PadLeft(2, "0"c)
+            odometerFreezeSecondLSB = Hex(freezeFrame(13)).PadLeft(2, "0"c)
+            odometerFreezeSecondMSB = Hex(freezeFrame(14)).PadLeft(2, "0"c)
             'now concatenate odometerFreezeFirstHex
             odometerFreezeFirstHex = odometerFreezeFirstLSB & odometerFreezeFirstMSB & odometerFreezeSecondLSB & odometerFreezeSecondMSB
             odometerFreezeFirstDec = Convert.ToInt32(odometerFreezeFirstHex, 16) * 5
             odometerFreezeFirst = odometerFreezeFirstDec * 0.001  'resultant km
 
             'speed for the first occurrence of the fault
-            hostSpeedFirstLSB = Hex(freezeFrame(15))
-            hostSpeedFirstMSB = Hex(freezeFrame(16))
+            hostSpeedFirstLSB = Hex(freezeFrame(15)).PadLeft(2, "0"c)
+            hostSpeedFirstMSB = Hex(freezeFrame(16)).PadLeft(2, "0"c)
             'now concatenate hostSpeedFirstHex
             hostSpeedFirstHex = hostSpeedFirstLSB & hostSpeedFirstMSB
             hostSpeedFirstDec = Convert.ToInt32(hostSpeedFirstHex, 16) * 0.01
@@ -318,18 +318,18 @@ Public Class frmDTCs
             tempFirstF = (tempFirstDec * 9 / 5 + 32)
 
             'now the odometer for the last occurrence of the fault
-            odometerFreezeLastLSB = Hex(freezeFrame(57))
-            odometerFreezeLastMSB = Hex(freezeFrame(58))
-            odometerFreezeThirdLSB = Hex(freezeFrame(59))
-            odometerFreezeThirdMSB = Hex(freezeFrame(60))
+            odometerFreezeLastLSB = Hex(freezeFrame(57)).PadLeft(2, "0"c)
+            odometerFreezeLastMSB = Hex(freezeFrame(58)).PadLeft(2, "0"c)
+            odometerFreezeThirdLSB = Hex(freezeFrame(59)).PadLeft(2, "0"c)
+            odometerFreezeThirdMSB = Hex(freezeFrame(60)).PadLeft(2, "0"c)
             'now concatenate odometerFreezeLastHex
             odometerFreezeLastHex = odometerFreezeLastLSB & odometerFreezeLastMSB & odometerFreezeThirdLSB & odometerFreezeThirdMSB
             odometerFreezeLastDec = Convert.ToInt32(odometerFreezeLastHex, 16) * 5
             odometerFreezeLast = odometerFreezeLastDec * 0.001  'resultant km
 
             'speed for the last occurrence of the fault
-            hostSpeedLastLSB = Hex(freezeFrame(61))
-            hostSpeedLastMSB = Hex(freezeFrame(62))
+            hostSpeedLastLSB = Hex(freezeFrame(61)).PadLeft(2, "0"c)
+            hostSpeedLastMSB = Hex(freezeFrame(62)).PadLeft(2, "0"c)
             'now concatenate hostSpeedLastHex
             hostSpeedLastHex = hostSpeedLastLSB & hostSpeedLastMSB
             hostSpeedLastDec = Convert.ToInt32(hostSpeedLastHex, 16) * 0.01

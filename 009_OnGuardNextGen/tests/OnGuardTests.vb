@@ -60,8 +60,8 @@ Public Class OnGuardTests
     End Function
 
     Private Shared ReadOnly Release7Frames As String() = {
-        "55.9 MPH|310,686.3 Miles|68 F|60.4 MPH|310,839.6 Miles|86 F|5|18",
-        "90.0 KPH|500,001.2 Km|20 C|97.2 KPH|500,248.0 Km|30 C|5|18"}
+        "55.9 MPH|310,518.4 Miles|68 F|60.4 MPH|310,839.6 Miles|86 F|5|18",
+        "90.0 KPH|499,731.1 Km|20 C|97.2 KPH|500,248.0 Km|30 C|5|18"}
 
     ' 009.1, and ClearMainFormInfo: a second load shows the appended texts once.
     <Fact>
@@ -162,7 +162,7 @@ Public Class OnGuardTests
         Dim lines As String() = File.ReadAllLines(report)
         File.Delete(report)
         Assert.Contains("Serial Number:" & vbTab & vbTab & vbTab & "000000123456", lines)
-        Assert.Contains("Active" & vbTab & "1590" & vbTab & "09" & vbTab & "90.0 KPH " & vbTab & vbTab & "500,001.2 Km" & vbTab & "20 C" & vbTab & vbTab & "97.2 KPH " & vbTab & "500,248.0 Km" & vbTab & "30 C" & vbTab & vbTab & "5" & vbTab & vbTab & "18" & vbTab & vbTab & "CAN Time Out ACC1", lines)
+        Assert.Contains("Active" & vbTab & "1590" & vbTab & "09" & vbTab & "90.0 KPH " & vbTab & vbTab & "499,731.1 Km" & vbTab & "20 C" & vbTab & vbTab & "97.2 KPH " & vbTab & "500,248.0 Km" & vbTab & "30 C" & vbTab & vbTab & "5" & vbTab & vbTab & "18" & vbTab & vbTab & "CAN Time Out ACC1", lines)
         Assert.Equal({"DTCs have been cleared." & vbCr & vbCr & "DTC list will now refresh.", "No faults detected."}, ui.Messages)
     End Sub
 
