@@ -12,7 +12,7 @@ case $part in
     005) project=005_AltaVan/src/AltaVan.vbproj; export J1939DIAG_UDS_UNIT="${J1939DIAG_UDS_UNIT:-altavan}"
          set -- "$(realpath -m "${1:-}");${2:-}" ;;   # one argument: "<PAR file>;<client code>"
     009) project=009_OnGuardNextGen/src/OnGuardNextGen.vbproj; export J1939DIAG_UDS_UNIT="${J1939DIAG_UDS_UNIT:-onguard}" ;;
-    *) echo "usage: bash start.sh 001|003 [arguments]" >&2; exit 2 ;;
+    *) echo "usage: bash start.sh 001|002|003|004|005|009 [arguments]" >&2; exit 2 ;;
 esac
 dotnet build "$root/$project" -v q -nologo || exit 1
 dir=$(dirname "$root/$project")/bin/Debug/net48
