@@ -36,7 +36,7 @@ namespace Dorvodor.Registration.Gui
             updateResultCode = res.ResultCode;
             switch (res.ResultCode)
             {
-                case UpdateResult.UpdateResultCode.NoUpdatesAvailable:
+                case UpdateResult.UpdateResultCode.None:
                     {
                         // Only a result with no updates pushes the nag date forward, so any other
                         // outcome leaves the reminder due.
@@ -47,15 +47,15 @@ namespace Dorvodor.Registration.Gui
                     break;
                 
 
-                case UpdateResult.UpdateResultCode.ConnectionFailed:
+                case UpdateResult.UpdateResultCode.NotConnected:
                     ShowHTMLInstructions(HTMLBuilder.BuildConnectionFailureInstructions());
                     break;
-                case UpdateResult.UpdateResultCode.UpdateAvailableDownload:
+                case UpdateResult.UpdateResultCode.ReadyToDownload:
                     ShowTextInstructions(Strings.NewSoftwareReadyToDownload);
                     ShowYesNoButtons();
                    
                     break;
-                case UpdateResult.UpdateResultCode.UpdateAvailableInstall:
+                case UpdateResult.UpdateResultCode.ReadyToInstall:
                      ShowTextInstructions(Strings.InstallUpdatePrompt);
                     ShowYesNoButtons();
                     break;
@@ -75,7 +75,7 @@ namespace Dorvodor.Registration.Gui
                         ShowCloseButton();
                     }
                     break;
-                case UpdateResult.UpdateResultCode.Error:
+                case UpdateResult.UpdateResultCode.Fail:
                     ShowTextInstructions(string.Format(Strings.FormatErrorCheckingUpdates,
                                                        AppConfig.Instance.CustomerServicePhoneNumber));
                     break;
@@ -94,7 +94,7 @@ namespace Dorvodor.Registration.Gui
 
             // The install prompt shown here is replaced by the calls that follow, so the
             // connection failure text and Try Again/Cancel buttons are what stay on screen.
-            if (res.ResultCode == UpdateResult.UpdateResultCode.UpdateAvailableInstall)
+            if (res.ResultCode == UpdateResult.UpdateResultCode.ReadyToInstall)
             {
                 ShowTextInstructions(Strings.InstallUpdatePrompt);
                 ShowYesNoButtons();
@@ -113,12 +113,12 @@ namespace Dorvodor.Registration.Gui
             SoftwareUpdatePresenter softwareUpdatePresenter = new SoftwareUpdatePresenter(new FormUpdateSoftware());
             // Download and install leave the wizard through the base handler; any other code keeps
             // this view open with an error.
-            if (updateResultCode == UpdateResult.UpdateResultCode.UpdateAvailableDownload)
+            if (updateResultCode == UpdateResult.UpdateResultCode.ReadyToDownload)
             {
                 softwareUpdatePresenter.StartDownload();
                 return base.DoDialogYes();
             }
-            else if (updateResultCode == UpdateResult.UpdateResultCode.UpdateAvailableInstall)
+            else if (updateResultCode == UpdateResult.UpdateResultCode.ReadyToInstall)
             {
                 softwareUpdatePresenter.StartInstall();
                 return base.DoDialogYes();
