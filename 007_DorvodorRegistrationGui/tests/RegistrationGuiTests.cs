@@ -198,6 +198,21 @@ namespace Dorvodor.Registration.Gui.Tests
         }
 
         [Fact]
+        public void InitializeWarnsWhenTheProductWasNeverInstalled()
+        {
+            try
+            {
+                ui.Run(() => RegistrationWizard.Initialize(0x7008, 1, 5));
+            }
+            finally
+            {
+                RegistrationWizard.Initialize(Product.AppId, 1, 5);
+            }
+
+            Assert.Equal(new[] { "The product's data folder was not found. Please re-install the application." }, ui.Messages);
+        }
+
+        [Fact]
         public void StartupClockSetBackIsCountedAndPastThreeTimesRefused()
         {
             Product.SetLastClockTime(DateTime.Now.AddHours(48));
