@@ -17,3 +17,6 @@ dotnet build "$root/stubs/Toolbox/Toolbox.csproj" -v q -nologo || return 1
 for program in Adapter_Selection ECAS_CAN2 PABS_J1939 MW_Radar; do
     cp "$bin/programs/Toolbox.exe" "$bin/programs/$program.exe"
 done
+# The WebBrowser control's HTML engine (stubs/WebBrowserEngine), which Mono loads by name from MONO_PATH.
+dotnet build "$root/stubs/WebBrowserEngine/WebBrowserEngine.csproj" -v q -nologo || return 1
+export MONO_BROWSER_ENGINE=webkit MONO_PATH="$bin/webbrowser${MONO_PATH:+:$MONO_PATH}"

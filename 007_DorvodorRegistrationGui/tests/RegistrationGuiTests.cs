@@ -98,7 +98,7 @@ namespace Dorvodor.Registration.Gui.Tests
         {
             bool registered = false, offline = false, result = true;
             RegistrationAccess.Instance.RegisteredCompleted += (s, e) => registered = true;
-            string language = null, activation = null;
+            string language = null, refusal = null, activation = null;
 
             ui.OnTick = form =>
             {
@@ -113,9 +113,11 @@ namespace Dorvodor.Registration.Gui.Tests
                     UiRunner.Find<TextBox>(form, "textBoxProductKey0").Text = "ABCD23456EFGH";
                     UiRunner.Click(form, "buttonRegisterOnline");
                 }
-                else if (form is FormProductKey && registered && !offline && UiRunner.Find<Button>(form, "buttonRegisterOnline").Enabled)
+                else if (form is FormProductKey && registered && !offline && UiRunner.Find<WebBrowser>(form, "webBrowser").DocumentText.Contains("is not valid"))
                 {
                     offline = true;
+                    refusal = UiRunner.Find<WebBrowser>(form, "webBrowser").DocumentText;
+                    Assert.True(UiRunner.Find<Button>(form, "buttonRegisterOnline").Enabled);
                     UiRunner.Click(form, "buttonRegisterOffline");
                 }
                 else if (form is FormActivationCode && activation == null)
@@ -135,7 +137,7 @@ namespace Dorvodor.Registration.Gui.Tests
             Assert.Equal("Please select your language:", language);
             Assert.Equal("ABCD23456EFGH", Settings.Instance.ProductKey);
             Assert.Equal(RegistrationAccess.RegistrationResult.InvalidProductKey, RegistrationAccess.Instance.RegistrationResultProperty);
-            Assert.True(offline);
+            Assert.Contains(">The Product Key is not valid. Please check it, or call customer service at 1-800-555-0107.<", refusal);
             Assert.Equal("The Activation Code was not accepted. Please check it, or call customer service at 1-800-555-0107.", activation);
             Assert.Equal(new[] { "Registration is not complete. Do you want to quit?" }, ui.Messages);
             Assert.False(RegistrationWizard.RegistrationValid);
@@ -164,7 +166,7 @@ namespace Dorvodor.Registration.Gui.Tests
                 {
                     KeyPressEventArgs e = new KeyPressEventArgs(c);
                     keyPress.Invoke(form, new object[] { boxes[0], e });
-                    refusedTyped &= e.Handled;
+                    refusedTyped &= e.Handled && UiRunner.Find<WebBrowser>(form, "webBrowser").DocumentText.Contains("Invalid character");
                 }
                 int section = 0;
                 foreach (char c in "ABCD23456EFGH")

@@ -19,6 +19,7 @@ namespace Dorvodor.Registration.Gui.Tests
         /// <summary>The button each message box is closed with.</summary>
         public DialogResult Answer = DialogResult.OK;
         public Action<Form> OnTick;
+        private Exception tickFailure;
 
         public void Run(Action action, int timeoutSeconds = 20)
         {
@@ -48,9 +49,9 @@ namespace Dorvodor.Registration.Gui.Tests
             {
                 throw new TimeoutException("UI code did not finish");
             }
-            if (failure != null)
+            if (failure != null || tickFailure != null)
             {
-                throw new Exception("UI code failed", failure);
+                throw new Exception("UI code failed", tickFailure ?? failure);
             }
         }
 
@@ -68,7 +69,19 @@ namespace Dorvodor.Registration.Gui.Tests
                 {
                     // Queued, not called: Mono's timer ticks no more while a tick handler waits
                     // on a dialog that OnTick opens.
-                    form.BeginInvoke(new Action(() => OnTick(form)));
+                    form.BeginInvoke(new Action(() =>
+                    {
+                        try
+                        {
+                            OnTick(form);
+                        }
+                        catch (Exception ex)
+                        {
+                            // Kept for Run to throw; the thread's forms close so it ends.
+                            tickFailure = tickFailure ?? ex;
+                            Application.ExitThread();
+                        }
+                    }));
                 }
             }
         }
