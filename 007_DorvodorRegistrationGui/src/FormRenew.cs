@@ -1,6 +1,5 @@
 using System;
-using System.Net;
-using System.Text.RegularExpressions;
+using System.Collections.Generic;
 using System.Threading;
 using System.Windows.Forms;
 using Dorvodor.Registration.API;
@@ -139,15 +138,12 @@ namespace Dorvodor.Registration.Gui
 
         protected void ShowTextInstructions(string text)
         {
-            OnUiThread(() => this.labelInstructions.Text = text);
+            ShowHTMLInstructions(HTMLBuilder.BuildInstructionHTML(new List<string>() { text }, null));
         }
 
-        /// <summary>Shows HTMLBuilder's instructions as text: lines, and bullet points as "- ".</summary>
         protected void ShowHTMLInstructions(string html)
         {
-            string text = Regex.Replace(html, "<br/>|</li>", Environment.NewLine);
-            text = Regex.Replace(text.Replace("<li>", "- "), "<[^>]*>", string.Empty);
-            ShowTextInstructions(WebUtility.HtmlDecode(text));
+            OnUiThread(() => this.webBrowser.DocumentText = html);
         }
 
         private void ShowButtons(params Button[] shown)
@@ -177,7 +173,7 @@ namespace Dorvodor.Registration.Gui
 
         #region Windows Form Designer generated code
 
-        private Label labelInstructions;
+        private WebBrowser webBrowser;
         private FlowLayoutPanel flowLayoutPanelButtons;
         private Button buttonYes;
         private Button buttonNo;
@@ -187,7 +183,7 @@ namespace Dorvodor.Registration.Gui
 
         private void InitializeComponent()
         {
-            this.labelInstructions = new Label();
+            this.webBrowser = new WebBrowser();
             this.flowLayoutPanelButtons = new FlowLayoutPanel();
             this.buttonYes = NewButton("buttonYes", "Yes", DialogResult.Yes);
             this.buttonNo = NewButton("buttonNo", "No", DialogResult.Ignore);
@@ -196,11 +192,15 @@ namespace Dorvodor.Registration.Gui
             this.buttonCancel = NewButton("buttonCancel", "Cancel", DialogResult.Cancel);
             this.SuspendLayout();
             // 
-            // labelInstructions
+            // webBrowser
             // 
-            this.labelInstructions.Location = new System.Drawing.Point(247, 34);
-            this.labelInstructions.Name = "labelInstructions";
-            this.labelInstructions.Size = new System.Drawing.Size(319, 240);
+            this.webBrowser.AllowWebBrowserDrop = false;
+            this.webBrowser.IsWebBrowserContextMenuEnabled = false;
+            this.webBrowser.Location = new System.Drawing.Point(247, 34);
+            this.webBrowser.Name = "webBrowser";
+            this.webBrowser.ScrollBarsEnabled = false;
+            this.webBrowser.Size = new System.Drawing.Size(319, 240);
+            this.webBrowser.WebBrowserShortcutsEnabled = false;
             // 
             // flowLayoutPanelButtons
             // 
@@ -212,7 +212,7 @@ namespace Dorvodor.Registration.Gui
             // 
             // FormRenew
             // 
-            this.Controls.Add(this.labelInstructions);
+            this.Controls.Add(this.webBrowser);
             this.Controls.Add(this.flowLayoutPanelButtons);
             this.Name = "FormRenew";
             this.ResumeLayout(false);

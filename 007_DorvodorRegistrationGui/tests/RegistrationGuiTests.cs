@@ -286,8 +286,8 @@ namespace Dorvodor.Registration.Gui.Tests
             ui.OnTick = form =>
             {
                 string text = form is FormUpdateSoftware ? UiRunner.Find<Label>(form, "labelStatus").Text
-                    : form is FormCheckForUpdates ? UiRunner.Find<Label>(form, "labelInstructions").Text : null;
-                if (text != null && text.StartsWith("An error occurred"))
+                    : form is FormCheckForUpdates ? UiRunner.Find<WebBrowser>(form, "webBrowser").DocumentText : null;
+                if (text != null && text.Contains("An error occurred"))
                 {
                     if (form is FormUpdateSoftware)
                     {
@@ -317,7 +317,7 @@ namespace Dorvodor.Registration.Gui.Tests
 
             string refusal = "An error occurred while checking for updates. If the problem persists, call customer service at 1-800-555-0107.";
             Assert.Equal(refusal, updater);
-            Assert.Equal(refusal, wizardStep);
+            Assert.Contains(">" + refusal + "<", wizardStep);
             Assert.False(SoftwareUpdateAccess.Instance.InstallHasStarted);
         }
 
