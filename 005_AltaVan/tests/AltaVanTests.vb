@@ -1,6 +1,5 @@
 Imports System.Reflection
 Imports System.Runtime.InteropServices
-Imports System.Security.Cryptography
 Imports System.Text
 Imports AltaVan
 
@@ -34,9 +33,11 @@ Public Class AltaVanTests
     End Sub
 
     ''' <summary>
-    ''' Good with records replaced (or added) by the given ones, written to Dir\name encrypted as
-    ''' frmMain reads it (DES with the key and IV the program holds, ASCII, as WriteEncrFile
-    ''' writes, without the COMP record WriteEncrFile adds to a used file).
+    ''' Good with records replaced (or added) by the given ones, written to Dir\name by frmMain's
+    ''' own WriteEncrFile. That adds the COMP record of a used file, so the records go in followed
+    ''' by the cipher's padding (n bytes of value n up to a whole 8-byte block) and the file is cut
+    ''' after that block: DES-CBC encrypts each block from those before it, so what stays is the
+    ''' file of the records alone.
     ''' </summary>
     Private Shared Function Par(ByVal name As String, ByVal ParamArray records() As String) As String
         Dim lines As List(Of String) = Good.ToList()
@@ -46,10 +47,14 @@ Public Class AltaVanTests
         Next
         Dim file As String = Path.Combine(Dir, name)
         IO.File.Delete(Path.ChangeExtension(file, ".4e"))     ' left by an earlier run
-        Using des As New DESCryptoServiceProvider With {.Key = Encoding.ASCII.GetBytes("KEY_HERE"), .IV = Encoding.ASCII.GetBytes("IV_HERE_")},
-              cs As New CryptoStream(IO.File.Create(file), des.CreateEncryptor, CryptoStreamMode.Write)
-            Dim bytes As Byte() = Encoding.ASCII.GetBytes(String.Join(vbCrLf, lines) & vbCrLf)
-            cs.Write(bytes, 0, bytes.Length)
+        Dim size As Integer = String.Join(vbCrLf, lines).Length + 2, pad As Integer = 8 - size Mod 8
+        lines.Add(New String(ChrW(pad), pad))
+        Using f As New frmMain
+            GetType(frmMain).GetField("PARFileArray", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, lines.ToArray())
+            f.WriteEncrFile(file)
+        End Using
+        Using fs As IO.FileStream = IO.File.OpenWrite(file)
+            fs.SetLength(size + pad)
         End Using
         Return file
     End Function
