@@ -12,12 +12,17 @@ namespace Dorvodor.Registration.Common
     public static class XmlEncryption
     {
         /// <summary>
-        /// Loads the file and decrypts its EncryptedData in place.
+        /// Loads the file that Encrypt wrote and decrypts its EncryptedData in place; a file that is
+        /// not encrypted throws CryptographicException.
         /// </summary>
         public static XmlDocument Decrypt(string path)
         {
             XmlDocument document = new XmlDocument();
             document.Load(path);
+            if (document.DocumentElement.LocalName != "EncryptedData" || document.DocumentElement.NamespaceURI != EncryptedXml.XmlEncNamespaceUrl)
+            {
+                throw new CryptographicException(path + " is not encrypted");
+            }
 
             using (SymmetricAlgorithm key = CreateKey())
             {
