@@ -43,7 +43,7 @@ Module DLLFunctions
     ''' The request bytes are a PGN, least-significant byte first; this form fills up to
     ''' nReplyLen bytes of the unit's reply.
     ''' </summary>
-    Public Declare Function SendDMRequest Lib ".\J1939DIAG_UDS.dll" Alias "SendDMRequestReply" (ByVal Len As Integer, ByRef bytes As Byte, ByRef reply As Byte, ByVal nReplyLen As Integer) As Integer
+    Public Declare Function SendDMRequest Lib ".\J1939DIAG_UDS.dll" (ByVal Len As Integer, ByRef bytes As Byte, ByRef reply As Byte, ByVal nReplyLen As Integer) As Integer
     Public Declare Function IOControl Lib ".\J1939DIAG_UDS.dll" (ByVal nLen As Integer, ByRef bytes As Byte, ByVal IDHigh As Byte, ByVal IDLow As Byte, ByVal bControl As Byte) As Integer
     ''' <summary>
     ''' request holds nLen bytes: the routine control type, the routine ID high and low, then any

@@ -283,21 +283,13 @@ static void remove_faults(int active)
     uds.nfaults = kept;
 }
 
-int SendDMRequest(int Len, uint8_t *bytes)
+/* Declared with a reply buffer (009) and without one (004, for DM3 only, which has no reply). */
+int SendDMRequest(int Len, uint8_t *bytes, uint8_t *reply, int nReplyLen)
 {
     unsigned pgn = request_pgn(Len, bytes);
-    HOOK("SendDMRequest", Len, bytes, bytes, pgn, 0);
+    HOOK("SendDMRequest", Len, bytes, reply, pgn, nReplyLen);
     CONNECTED();
     if (pgn == 65228) { remove_faults(0); return 0; }   /* DM3: clear previously active DTCs */
-    uds_record *r = uds_find(UDS_DM, pgn);
-    return r ? r->len : -1;
-}
-
-int SendDMRequestReply(int Len, uint8_t *bytes, uint8_t *reply, int nReplyLen)
-{
-    unsigned pgn = request_pgn(Len, bytes);
-    HOOK("SendDMRequestReply", Len, bytes, reply, pgn, nReplyLen);
-    CONNECTED();
     uds_record *r = uds_find(UDS_DM, pgn);
     if (!r) return -1;
     memcpy(reply, r->data, r->len < nReplyLen ? r->len : nReplyLen);
