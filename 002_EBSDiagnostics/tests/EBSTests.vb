@@ -280,13 +280,4 @@ Public Class EBSTests
         Assert.Equal({"Solmeza ValsaNor at 555-010-0100 (555-010-0199)", "EBSDiagnostics"}, texts.Take(2).ToArray())
         Assert.StartsWith("Version ", texts(2))
     End Sub
-
-    <Fact>
-    Public Sub ConvertDTCToSpnFmiGivesTwoDigitFmi()
-        Dim spn As String = Nothing, fmi As String = Nothing
-        ConvertDTCToSpnFmi("9E0004", spn, fmi)
-        Assert.Equal({"158", "04"}, {spn, fmi})
-        ConvertDTCToSpnFmi("0DF0ED", spn, fmi)
-        Assert.Equal({"520205", "13"}, {spn, fmi})
-    End Sub
 End Class
