@@ -22,7 +22,7 @@ Partial Module modGlobalFunctions
     Public Function OrganizeParameters(ByVal sName As String, ByVal sData As String) As Integer
 
         Dim iCode As Integer
-        If Len(sName) = 3 Then iCode = CInt(Val(sData))   'the parameters 001 to 035
+        If IsNumeric(sName) Then iCode = CInt(Val(sData))   'the parameters 001 to 035
         Dim blnOn As Boolean = (iCode = 1)
 
         Select Case UCase(Trim(sName))
