@@ -26,8 +26,6 @@ Partial Class frmDatalink
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.Label1 = New System.Windows.Forms.Label
         Me.lblDatalinkState = New System.Windows.Forms.TextBox
-        Me.Label2 = New System.Windows.Forms.Label
-        Me.lblEngineSpeed = New System.Windows.Forms.TextBox
         Me.GroupBox1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -57,8 +55,6 @@ Partial Class frmDatalink
         '
         Me.GroupBox1.Controls.Add(Me.Label1)
         Me.GroupBox1.Controls.Add(Me.lblDatalinkState)
-        Me.GroupBox1.Controls.Add(Me.Label2)
-        Me.GroupBox1.Controls.Add(Me.lblEngineSpeed)
         Me.GroupBox1.Location = New System.Drawing.Point(40, 55)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(292, 110)
@@ -80,22 +76,6 @@ Partial Class frmDatalink
         Me.lblDatalinkState.Name = "lblDatalinkState"
         Me.lblDatalinkState.ReadOnly = True
         Me.lblDatalinkState.Size = New System.Drawing.Size(90, 20)
-        '
-        'Label2
-        '
-        Me.Label2.AutoSize = True
-        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label2.Location = New System.Drawing.Point(17, 66)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(130, 13)
-        Me.Label2.Text = "Engine Speed:"
-        '
-        'lblEngineSpeed
-        '
-        Me.lblEngineSpeed.Location = New System.Drawing.Point(170, 63)
-        Me.lblEngineSpeed.Name = "lblEngineSpeed"
-        Me.lblEngineSpeed.ReadOnly = True
-        Me.lblEngineSpeed.Size = New System.Drawing.Size(90, 20)
         '
         'frmDatalink
         '
@@ -121,6 +101,4 @@ Partial Class frmDatalink
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents lblDatalinkState As System.Windows.Forms.TextBox
-    Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents lblEngineSpeed As System.Windows.Forms.TextBox
 End Class

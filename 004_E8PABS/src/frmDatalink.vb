@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Components › Engine Datalink: shows whether the engine answers on the J1939 data link the unit
-''' shares with it (EEC1, PGN 61444) and the engine speed it reports, refreshed every 500 ms.
+''' shares with it (EEC1, PGN 61444), refreshed every 500 ms.
 ''' </summary>
 Public Class frmDatalink
 
@@ -21,16 +21,13 @@ Public Class frmDatalink
         Dim RetVal As Integer = -1
 
         RetVal = RequestPGN(0, &HF0, &H4, Data(0))
-        ' Engine speed is bytes 4 and 5, low byte first, at 0.125 rpm per count; FF FF is "not
-        ' available".
+        ' The link is up when EEC1 carries an engine speed (bytes 4 and 5); FF FF is "not available".
         If RetVal < 0 Or (Data(3) = &HFF And Data(4) = &HFF) Then
             lblDatalinkState.Text = "N/A"
             lblDatalinkState.BackColor = Color.White
-            lblEngineSpeed.Text = "N/A"
         Else
             lblDatalinkState.Text = "OK"
             lblDatalinkState.BackColor = Color.Yellow
-            lblEngineSpeed.Text = Format((Data(4) * 256 + Data(3)) * 0.125, "#0 rpm")
         End If
     End Sub
 

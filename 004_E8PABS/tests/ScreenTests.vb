@@ -158,7 +158,7 @@ Public Class ScreenTests
 
     <Fact>
     Public Sub RelayAndEngineDatalink()
-        Dim relay As String = Nothing, outputs As Byte() = Nothing, link As String() = Nothing
+        Dim relay As String = Nothing, outputs As Byte() = Nothing, link As String = Nothing
         Assert.Empty(WithMain(Sub(main, r)
                                   main.RelayToolStripMenuItem.PerformClick()
                                   Dim f = Open(Of frmRelay)()
@@ -168,11 +168,11 @@ Public Class ScreenTests
                                   outputs = Unit(1, 0, 2)
                                   main.EngineDatalinkToolStripMenuItem.PerformClick()
                                   Dim d = Open(Of frmDatalink)()
-                                  link = {d.lblDatalinkState.Text, d.lblEngineSpeed.Text}
+                                  link = d.lblDatalinkState.Text
                               End Sub).Messages)
         Assert.Equal("ON", relay)
         Assert.Equal({1}, outputs)
-        Assert.Equal({"OK", "700 rpm"}, link)
+        Assert.Equal("OK", link)
     End Sub
 
     <Fact>
