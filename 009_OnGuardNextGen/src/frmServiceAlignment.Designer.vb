@@ -34,7 +34,7 @@ Partial Class frmServiceAlignment
         Me.lblTitle.Name = "lblTitle"
         Me.lblTitle.Size = New System.Drawing.Size(360, 40)
         Me.lblTitle.TabIndex = 0
-        Me.lblTitle.Text = "Drive the truck straight ahead, then start the service alignment."
+        Me.lblTitle.Text = "Set up the alignment target in front of the radar, then start the service alignment."
         '
         'ProgressBarAlign
         '

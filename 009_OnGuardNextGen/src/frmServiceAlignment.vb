@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Options › Perform Service Alignment (modal): starts the radar's service alignment routine
-''' (routine FD 2A) and polls its results, showing the progress until the radar reports the
-''' result.
+''' (routine FD 2A: no file of the program names one, so it sits beside the antenna deviations
+''' FD2B and FD2C that the alignment sets) and polls its results, showing the progress until the
+''' radar reports the result.
 ''' </summary>
 Public Class frmServiceAlignment
 
