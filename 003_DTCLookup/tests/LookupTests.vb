@@ -46,4 +46,26 @@ Public Class LookupTests
         Lookup(6, "1", "1", label)
         Assert.Equal("Enter SID To Find", label)
     End Sub
+
+    <Fact>
+    Public Sub MaintenanceManualFromTheToolboxFolderThenClose()
+        Dim main As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName(), "Main")
+        Dim pdf As String = Path.Combine(Path.GetDirectoryName(main), "ECAS/ToolboxHTML/Documents/mm1315.pdf")
+        My.Computer.Registry.SetValue(MainPathKey, "Path", main)
+        Dim ui As New UiRunner
+        Dim closed As Boolean
+        ui.Run(Sub()
+                   Dim f As New frmDTCLookup
+                   f.Show()
+                   f.cboECUType.SelectedIndex = 10
+                   f.cmdLookupMM.PerformClick()
+                   Directory.CreateDirectory(Path.GetDirectoryName(pdf))
+                   File.WriteAllText(pdf, "")
+                   Assert.Throws(Of ComponentModel.Win32Exception)(Sub() f.cmdLookupMM.PerformClick())
+                   f.btnClose.PerformClick()
+                   closed = f.IsDisposed
+               End Sub)
+        Assert.Equal({"The Maintence Manual for the specified ECU could not be found."}, ui.Messages.ToArray())
+        Assert.True(closed)
+    End Sub
 End Class
