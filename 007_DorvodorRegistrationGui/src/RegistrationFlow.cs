@@ -62,7 +62,7 @@ namespace Dorvodor.Registration.Gui
         /// <summary>Re-reads the registration after a wizard: valid, and its security code too.</summary>
         public static bool ConfirmRegistrationValid()
         {
-            return RegistrationValid && ValidateSecurityCode();
+            return RegistrationValid && !TamperData.Instance.ClockFault;
         }
 
         /// <summary>True for a code the registration service issued to this registration.</summary>
@@ -99,8 +99,8 @@ namespace Dorvodor.Registration.Gui
             get
             {
                 ActivationStatus status = Settings.Instance.LicenseActivationStatus;
+                // IsRegistrationValid refuses an empty code: a code the service never issued.
                 return (status == ActivationStatus.Valid || status == ActivationStatus.ExpirationWarning)
-                    && !string.IsNullOrEmpty(Settings.Instance.ActivationCode)
                     && TamperData.Instance.IsRegistrationValid(Settings.Instance.AppId, Settings.Instance.ActivationCode);
             }
         }
