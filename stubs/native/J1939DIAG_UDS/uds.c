@@ -119,6 +119,10 @@ static const char *unit_path(char *buf, size_t size)
     return buf;
 }
 
+/* The memory is the unit's EEPROM: reloading the same unit keeps what was written into it. */
+static char loaded_path[4096];
+static uint8_t kept_mem[sizeof uds.mem];
+
 static int load_unit(void)
 {
     char pathbuf[4096], line[8192], *tok[1024];
@@ -126,6 +130,8 @@ static int load_unit(void)
     FILE *f = path ? fopen(path, "r") : NULL;
     uint8_t bytes[UDS_MAX_BYTES];
     if (!f) return -1;
+    int same_unit = !strcmp(path, loaded_path);
+    if (same_unit) memcpy(kept_mem, uds.mem, sizeof kept_mem);
     memset(&uds, 0, sizeof uds);
     while (fgets(line, sizeof line, f)) {
         int n = tokenize(line, tok, 1024), i = 2, len;
@@ -165,6 +171,8 @@ static int load_unit(void)
         }
     }
     fclose(f);
+    if (same_unit) memcpy(uds.mem, kept_mem, sizeof uds.mem);
+    snprintf(loaded_path, sizeof loaded_path, "%s", path);
     return 0;
 }
 

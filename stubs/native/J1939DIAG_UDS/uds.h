@@ -17,7 +17,8 @@
  *   pgn <pgn> <bytes>         RequestPGN reply for the J1939 parameter group
  *   dm <pgn> <bytes>          SendDMRequest reply for the requested PGN
  *   mem <word address> <bytes>   memory image, two bytes a word (Read/WriteMemoryByAddr);
- *                             writes are refused with -127 until security access is granted
+ *                             writes are refused with -127 until security access is granted;
+ *                             what is written stays when the same unit is read again (EEPROM)
  *   routine <request bytes> = <result bytes> [did <id> <bytes>]
  *                             RoutineControl: the request (control type, routine ID, options)
  *                             answers the result (at most 16 bytes) and may set an identifier;
