@@ -1,9 +1,7 @@
 using System;
 using System.IO;
 using System.Net;
-using System.Net.Sockets;
 using System.Threading;
-using System.Xml;
 using Dorvodor.Registration.API;
 using Dorvodor.Registration.Common;
 using Xunit;
@@ -23,28 +21,14 @@ namespace Dorvodor.Registration.Tests
 
         static Product()
         {
-            TcpListener probe = new TcpListener(IPAddress.Loopback, 0);
-            probe.Start();
-            ServiceAddress = "http://127.0.0.1:" + ((IPEndPoint)probe.LocalEndpoint).Port + "/sws/";
-            probe.Stop();
-
-            Paths.Initialize(AppId);
-            string appFolder = Paths.Instance.GetFolderPath(Paths.Folder.App);
-            if (Directory.Exists(appFolder))
-            {
-                Directory.Delete(appFolder, true);
-            }
-            Directory.CreateDirectory(appFolder);
-            Directory.CreateDirectory(Paths.Instance.GetFolderPath(Paths.Folder.Registration));
-
-            WriteProductFile(Paths.Instance.GetAppConfigPath(),
+            ServiceAddress = ProductFiles.FreeServiceAddress();
+            ProductFiles.Install(AppId,
                 "<Fields><availableCultures>en,fr</availableCultures>" +
                 "<customerServicePhoneList>en,1-800-555-0101,fr,1-800-555-0102</customerServicePhoneList>" +
                 "<registrationTerms>ProductKey,Tool Key</registrationTerms><productName>Test Product</productName>" +
                 "<connectedClockErrorLimitMinutes>10</connectedClockErrorLimitMinutes>" +
                 "<startupClockSetbackHoursLimit>24</startupClockSetbackHoursLimit>" +
-                "<runtimeClockSetbackHoursLimit>24</runtimeClockSetbackHoursLimit><subscription>true</subscription></Fields>");
-            WriteProductFile(Paths.Instance.GetConfigPath(),
+                "<runtimeClockSetbackHoursLimit>24</runtimeClockSetbackHoursLimit><subscription>true</subscription></Fields>",
                 "<Fields><registrationWebserviceUrl>" + ServiceAddress + "</registrationWebserviceUrl>" +
                 "<requiredFields>email,Contact</requiredFields><productKeyLength>13</productKeyLength></Fields>");
             Assert.Equal(ServiceAddress, Config.Instance.RegistrationWebserviceUrl);
@@ -52,22 +36,6 @@ namespace Dorvodor.Registration.Tests
             Settings.Instance.AppId = AppId;
             Settings.Instance.MajorVersion = 1;
             Settings.Instance.MinorVersion = 5;
-        }
-
-        public static void WriteProductFile(string path, string xml)
-        {
-            XmlDocument document = new XmlDocument();
-            document.LoadXml(xml);
-            XmlEncryption.Encrypt(document);
-            document.Save(path);
-        }
-
-        /// <summary>A fresh installed tamper record, loaded.</summary>
-        public static void InstallTamperFile()
-        {
-            File.Delete(Paths.Instance.GetTamperDataPath());
-            InstallAccess.InstallClockTamperFile(Paths.Instance.GetTamperDataPath());
-            TamperData.Instance.Load();
         }
 
         public static HttpListener StartService()
@@ -129,7 +97,7 @@ namespace Dorvodor.Registration.Tests
         [Fact]
         public void TamperDataRecordsAClockFaultAndCountsStartupSetbacks()
         {
-            Product.InstallTamperFile();
+            ProductFiles.InstallTamperFile();
             Settings.Instance.LastClockTime = DateTime.Now.AddHours(30);
 
             Assert.True(RegistrationAccess.Instance.ClockErrorAtStartup);
@@ -148,7 +116,7 @@ namespace Dorvodor.Registration.Tests
         [Fact]
         public void InstallAccessInstallsATamperFileWithoutFault()
         {
-            Product.InstallTamperFile();
+            ProductFiles.InstallTamperFile();
 
             Assert.False(TamperData.Instance.ClockFault);
             Assert.False(TamperData.Instance.IsRegistrationValid(Product.AppId, string.Empty));
@@ -190,7 +158,7 @@ namespace Dorvodor.Registration.Tests
         [Fact]
         public void RegistrationValidationAndDeactivationAreRefusedByTheService()
         {
-            Product.InstallTamperFile();
+            ProductFiles.InstallTamperFile();
             RegistrationAccess access = RegistrationAccess.Instance;
             ManualResetEvent connected = new ManualResetEvent(false), registered = new ManualResetEvent(false), validated = new ManualResetEvent(false);
             ActivationStatus status = ActivationStatus.Valid;

@@ -1,12 +1,11 @@
 using System;
 using System.IO;
 using System.Net;
-using System.Net.Sockets;
 using System.Reflection;
 using System.Windows.Forms;
-using System.Xml;
 using Dorvodor.Registration.API;
 using Dorvodor.Registration.Common;
+using Dorvodor.Registration.Tests;
 using Xunit;
 
 [assembly: CollectionBehavior(DisableTestParallelization = true)]
@@ -25,27 +24,13 @@ namespace Dorvodor.Registration.Gui.Tests
 
         static Product()
         {
-            TcpListener probe = new TcpListener(IPAddress.Loopback, 0);
-            probe.Start();
-            ServiceAddress = "http://127.0.0.1:" + ((IPEndPoint)probe.LocalEndpoint).Port + "/sws/";
-            probe.Stop();
-
-            Paths.Initialize(AppId);
-            string appFolder = Paths.Instance.GetFolderPath(Paths.Folder.App);
-            if (Directory.Exists(appFolder))
-            {
-                Directory.Delete(appFolder, true);
-            }
-            Directory.CreateDirectory(appFolder);
-            Directory.CreateDirectory(Paths.Instance.GetFolderPath(Paths.Folder.Registration));
-            WriteProductFile(Paths.Instance.GetAppConfigPath(),
+            ServiceAddress = ProductFiles.FreeServiceAddress();
+            ProductFiles.Install(AppId,
                 "<Fields><availableCultures>en,fr</availableCultures>" +
                 "<customerServicePhoneList>en,1-800-555-0107,fr,1-800-555-0108</customerServicePhoneList>" +
                 "<productName>Gui Test Product</productName><connectedClockErrorLimitMinutes>10</connectedClockErrorLimitMinutes>" +
                 "<startupClockSetbackHoursLimit>24</startupClockSetbackHoursLimit>" +
-                "<runtimeClockSetbackHoursLimit>24</runtimeClockSetbackHoursLimit><subscription>true</subscription></Fields>");
-            // config.xml is shared by the products on a computer: read at once.
-            WriteProductFile(Paths.Instance.GetConfigPath(),
+                "<runtimeClockSetbackHoursLimit>24</runtimeClockSetbackHoursLimit><subscription>true</subscription></Fields>",
                 "<Fields><registrationWebserviceUrl>" + ServiceAddress + "</registrationWebserviceUrl>" +
                 "<requiredFields>email</requiredFields><productKeyLength>13</productKeyLength></Fields>");
             Assert.Equal(ServiceAddress, Config.Instance.RegistrationWebserviceUrl);
@@ -53,20 +38,10 @@ namespace Dorvodor.Registration.Gui.Tests
             RegistrationWizard.Initialize(AppId, 1, 5);
         }
 
-        private static void WriteProductFile(string path, string xml)
-        {
-            XmlDocument document = new XmlDocument();
-            document.LoadXml(xml);
-            XmlEncryption.Encrypt(document);
-            document.Save(path);
-        }
-
         /// <summary>A freshly installed tamper record, the clocks right and English chosen.</summary>
         public static void Fresh()
         {
-            File.Delete(Paths.Instance.GetTamperDataPath());
-            InstallAccess.InstallClockTamperFile(Paths.Instance.GetTamperDataPath());
-            TamperData.Instance.Load();
+            ProductFiles.InstallTamperFile();
             Settings.Instance.Language = "en";
             SetLastClockTime(DateTime.Now);
         }
