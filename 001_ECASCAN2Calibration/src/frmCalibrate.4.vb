@@ -235,6 +235,7 @@ Partial Public Class frmCalibrate
                         btnResetNormal.Enabled = True
                         MsgBox("Normal level saved.")
                     Else
+                        Me.Enabled = True
                         Me.Close()
                     End If
                 End If
@@ -278,6 +279,7 @@ Partial Public Class frmCalibrate
                         btnResetUpper.Enabled = True
                         MsgBox("Upper level saved.")
                     Else
+                        Me.Enabled = True
                         Me.Close()
                     End If
                 End If
@@ -318,6 +320,7 @@ Partial Public Class frmCalibrate
                         btnResetLower.Enabled = True
                         MsgBox("Lower level saved.")
                     Else
+                        Me.Enabled = True
                         Me.Close()
                     End If
                 End If

@@ -56,6 +56,13 @@ Public Class CalibrationTests
                                 End Sub)
         Assert.Equal({"Difference of calibrated upper level to normal level at front axle is not within specified tolerance.", "Calibration will now restart.",
                       "Normal level saved.", "Upper level saved.", "Lower level saved.", "Calibration successfully completed!"}, ui.Messages.Skip(4))
+        Dim failed = RunCalibration(Sub(cal)
+                                        cal.btnActivateRearAxleMiddle.PerformClick()
+                                        cal.btnSteps.PerformClick()
+                                        cal.btnSteps.PerformClick()
+                                        Assert.True(cal.IsDisposed)
+                                    End Sub, "io 18 3000 10", "io 18 5200 10")
+        Assert.Equal("Calibrated value from height sensor is not within valid range, Front Axle Right", failed.Messages.Last())
     End Sub
 
     <Fact>

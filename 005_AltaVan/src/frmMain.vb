@@ -304,7 +304,7 @@ ErrHandler:
 
         Dim strName As String
 
-        strName = Replace(LCase(strPathAndName), ".e4", ".4e")
+        strName = Replace(strPathAndName, ".e4", ".4e", , , CompareMethod.Text)
         System.IO.File.Move(strPathAndName, strName)
 
     End Function

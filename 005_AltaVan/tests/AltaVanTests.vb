@@ -10,7 +10,7 @@ Imports AltaVan
 Public Class AltaVanTests
     Private Const VendorKey As String = "HKEY_CURRENT_USER\Software\Solmeza MIRABEX\Solmeza MIRABEX PC Diagnostics\"
     Private Const VIN As String = "9ZZAV0E40RS000017"
-    Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "altavantests")
+    Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "AltaVanTests")
     Private Shared ReadOnly StubsBin As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "bin"))
 
     ''' <summary>A file the unit takes: an RSC tractor, 6X4, 4S4M, for ECU part number 4008650560.</summary>
@@ -112,6 +112,7 @@ Public Class AltaVanTests
         Dim lines As String() = Run(sample)
         Assert.Equal({"All DTCs cleared.", "Final Result:  PASS"}, lines.Skip(lines.Length - 3).Take(2))
         Assert.False(IO.File.Exists(sample))
+        Assert.True(IO.File.Exists(Path.ChangeExtension(sample, ".4e")))
         Dim mem As Byte() = Memory()
         ' 006-008: 500 revolutions a mile, 1609344 / 500 mm, in 25 mm steps: 129
         Assert.Equal(New Byte() {129, 129, 129}, {mem(&H18), mem(&H19), mem(&H1A)})
