@@ -234,8 +234,7 @@ namespace Dorvodor.Registration.Common
 		{
 			// Indicate that a download is in progress
 			this.downloadIsInProgress = true;
-			// Progress is reset so that a 100 left over from an earlier download cannot mark this
-			// one as succeeded.
+			// Progress starts again from zero for this download.
 			this.downloadProgress = 0;
 
 			// Create directory if it does not exists
@@ -259,8 +258,8 @@ namespace Dorvodor.Registration.Common
 		/// </summary>
 		public void CancelDownload()
 		{
-			// A cancelled download still raises the completion event. Its progress is usually
-			// below 100, so it is reported through DownloadFailed.
+			// A cancelled download still raises the completion event. It is reported through
+			// DownloadFailed.
 			this.webClient.CancelAsync();
 		}
 
@@ -271,8 +270,8 @@ namespace Dorvodor.Registration.Common
 		/// <param name="e">event arguments with details about the current download progress</param>
 		private void WebClient_DownloadProgressChanged(object sender, DownloadProgressChangedEventArgs e)
 		{
-			// The last reported percentage is the only thing the completion handler uses to decide
-			// success.
+			// The last reported percentage is kept for reference; the completion handler decides
+			// success from the completion args.
 			this.downloadProgress = e.ProgressPercentage;
 
 			if (this.DownloadProgressChanged != null)
@@ -290,22 +289,20 @@ namespace Dorvodor.Registration.Common
 		/// <param name="e">event arguments with success/failure information about the download operation</param>
 		private void WebClient_DownloadFileCompleted(object sender, AsyncCompletedEventArgs e)
 		{
-			// !!! Note that we do not do e.Cancelled, e.UserState, or anything else because the file we're downloadling
+			// !!! Note that we only check e.Error and e.Cancelled, not e.UserState or anything else, because the file we're downloadling
 			// doesn't really matter. We care about the operation in general. The separate procedures to obtain the files we
 			// need should be analyzing if they were downloaded correctly or not.
 
 			// Keep track of download failures or successes
-			if (this.downloadProgress == 100)
+			if (e.Error == null && !e.Cancelled)
 			{
-				// Success means the last progress report reached 100. An error or cancel that
-				// arrives after that still counts as success. Handlers run before
+				// Success means the operation completed without error or cancel. Handlers run before
 				// downloadIsInProgress is cleared, so they still see DownloadIsInProgress as true.
 				this.DoDownloadSucceeded();
 			}
 			else
 			{
-				// Any final progress below 100 lands here, whether it came from an error, a cancel
-				// or a stalled download.
+				// Any completion with an error or a cancel lands here.
 				this.DoDownloadFailed();
 			}
 
