@@ -81,7 +81,7 @@ namespace Dorvodor.Registration.Gui
                 buffer.Dispose();
             // The buffer must match the control size, since OnPaint fills the whole client area
             // into it.
-            buffer = new Bitmap(Width, Height);
+            buffer = new Bitmap(Math.Max(1, Width), Math.Max(1, Height));
         }
 
         private void OnTimerUpdateTick(object sender, EventArgs e)
