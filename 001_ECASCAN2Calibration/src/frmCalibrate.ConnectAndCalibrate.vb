@@ -46,7 +46,7 @@ Partial Public Class frmCalibrate
             bConnected = True
 
             ' Start a default diagnostic session
-            nRet = apiStartDiagSession(129)
+            nRet = apiStartDiagSession(gnDiagSessionDefault)
 
             If nRet < 0 Then
                 UpdateStatus("StartDiagSession Default", nRet)

@@ -1,7 +1,7 @@
 Partial Public Class frmCalibrate
     Inherits System.Windows.Forms.Form
 
-    Public Sub UpdateStatus(ByVal s As String, Optional ByVal nCode As Integer = 9999)
+    Public Sub UpdateStatus(ByVal s As String, Optional ByVal nCode As Integer = NO_RETURNCODE)
         Dim st As DateTime = Date.Now
         Dim sst As String = ""
         Dim sFullStatus As String = st.ToString("yyyyMMdd-HH:mm:ss.fff> ")
@@ -15,10 +15,10 @@ Partial Public Class frmCalibrate
             ' The default 9999 means no code is appended. Codes of zero or more are shown in hex
             ' as success, -9999 shows the text of apiLastException, and other negative codes go
             ' through ErrorCodeDescription.
-            If nCode <> 9999 Then
+            If nCode <> NO_RETURNCODE Then
                 If nCode >= 0 Then
                     sst = ": Success=" + Hex(nCode)
-                ElseIf nCode = -9999 Then
+                ElseIf nCode = GOT_EXCEPTION Then
                     sst = apiLastException.Message
                 Else
                     sst = String.Format(": ERROR={0}", ErrorCodeDescription(nCode))
@@ -226,7 +226,7 @@ Partial Public Class frmCalibrate
                 ' Each reading is two bytes, high byte first. For example, bytes &H01 and &H2C
                 ' give 1 * 256 + 44 = 300. The largest value that reaches here is 65534, because
                 ' &HFFFF is shown as "..." above.
-                UpdateCurrentData(CInt((IOstatusBytes(0) * 256) + IOstatusBytes(1)), lblFrontLeftLevel)
+                UpdateCurrentData((IOstatusBytes(0) * 256) + IOstatusBytes(1), lblFrontLeftLevel)
                 If lblFrontLeftLevel.Text <> "..." Then
                     If CInt(lblFrontLeftLevel.Text) > 60000 Then UpdateCurrentData("Error", lblFrontLeftLevel)
                 End If
@@ -570,8 +570,7 @@ Partial Public Class frmCalibrate
     ''' Unlike picExit, this path disconnects and closes without the unfinished-calibration prompt.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        Dim nRet As Integer = -1
-        nRet = Disconnect()
+        Disconnect()
         Me.Close()
     End Sub
 
@@ -582,8 +581,7 @@ Partial Public Class frmCalibrate
                       "Are you sure you want to exit calibration? Selecting NO will allow you to continue the calibration process.", _
                       MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Exit Sub
         End If
-        Dim nRet As Integer = -1
-        nRet = Disconnect()
+        Disconnect()
         Me.Close()
     End Sub
 End Class

@@ -97,12 +97,11 @@ Partial Public Class frmCalibrate
 
         Dim lngSecurityKey As UInt32 'security key
         Dim lngSeed As UInt32
-        Dim pbyResponse() As Byte
 
-        Dim KYear As Byte, KMonth As Byte, KDay As Byte, kHour As Byte
+        Dim bBCDCentury As Byte, bBCDMonth As Byte, bBCDYear As Byte, bBCDDay As Byte
 
         'Begin new diagnostic session (BOTH SUSPENSIONS)
-        nRet = apiStartDiagSession(133)
+        nRet = apiStartDiagSession(gnDiagSessionFlash)
 
         If nRet < 0 Then
             UpdateStatus("StartDiagSession Flash", nRet)
@@ -118,17 +117,17 @@ Partial Public Class frmCalibrate
         End If
 
         'Calc password from seed
-        nRet = CalcPassword2Bytes(133, lngSeed, lngSecurityKey)
+        nRet = CalcPassword2Bytes(gnDiagSessionFlash, lngSeed, lngSecurityKey)
 
-        ' Unlike the other steps, any nonzero result counts as failure here. The fixed code 9999
+        ' Unlike the other steps, any nonzero result counts as failure here. The fixed code NO_RETURNCODE
         ' is reported in place of nRet.
         If nRet <> 0 Then
-            UpdateStatus("CalcPassword2Bytes EOL ERROR", 9999)
+            UpdateStatus("CalcPassword2Bytes EOL ERROR", NO_RETURNCODE)
             GoTo CalibrationFailed
         End If
 
         'Send key to ECU
-        GetBCDDate(Now(), KYear, KDay, KMonth, kHour)
+        GetBCDDate(Now(), bBCDCentury, bBCDYear, bBCDMonth, bBCDDay)
         nRet = apiSendKey2B(1, lngSecurityKey)
 
         If nRet < 0 Then
@@ -145,9 +144,7 @@ Partial Public Class frmCalibrate
         End If
 
         'DID AA99 (Program Date - Should contain the current date that the ECU is going to be calibrated)
-        Dim x() As Byte = {KDay, KMonth, kHour}
-        pbyResponse = x
-        nRet = apiWriteDataByLocID(pbyResponse, 153)
+        nRet = apiWriteDataByLocID(New Byte() {bBCDYear, bBCDMonth, bBCDDay}, 153)
 
         If nRet < 0 Then
             UpdateStatus("WriteDataByLocID", nRet)

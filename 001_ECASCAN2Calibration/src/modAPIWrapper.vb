@@ -413,8 +413,6 @@ Module modAPIWrapper
     Public Function apiActivateValvesLamps(ByVal ChargeVent As String, _
                                            ByVal ActivationBytes() As Byte) As Integer
         Try
-            Dim foo As Byte() = ActivationBytes
-
             ' Always sends 9 bytes to local ID 88 (&H58) with support parameter 6, so
             ' ActivationBytes must hold at least 9 elements.
             Return apiIOControlID(9, ActivationBytes, 88, 6)

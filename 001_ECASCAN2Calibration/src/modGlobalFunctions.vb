@@ -16,7 +16,7 @@ Module modGlobalFunctions
         Dim ManufacturingData() As Byte
 
         'start diagnostic session
-        nRetCode = apiStartDiagSession(&H85)
+        nRetCode = apiStartDiagSession(gnDiagSessionFlash)
         If nRetCode < 0 Then
             Call frmCalibrate.UpdateStatus("StartDiagSession Flash", nRetCode) : Return nRetCode
         End If
@@ -29,7 +29,7 @@ Module modGlobalFunctions
         'the seed that was returned is in variable "seed"
 
         'calculate password
-        nRetCode = CalcPassword2Bytes(133, seed, key)
+        nRetCode = CalcPassword2Bytes(gnDiagSessionFlash, seed, key)
         ' The status line shows NO_RETURNCODE, but the library's own code is still what is
         ' returned.
         If nRetCode <> 0 Then
