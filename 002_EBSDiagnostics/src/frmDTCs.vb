@@ -77,7 +77,7 @@ Public Class frmDTCs
         Dim Exists As Boolean
         Dim strStatusSub As String
 
-        Dim tmp1 As String = ""
+        Dim systemText As String = ""
         strPad = ""
 
         ' Step 3 + 1 walks one 4-byte fault at a time: three code bytes, then the status byte at
@@ -114,16 +114,16 @@ Public Class frmDTCs
 
                 ' DTCs maps the key to an index shared by aryDTCSystem and aryExplainedErrors.
                 Key = DTCs.Item(lstDTC(dataLineNum))
-                tmp1 = aryDTCSystem(Key)
+                systemText = aryDTCSystem(Key)
             Else
                 ' This text is shown when the key has no entry in DTCs.
-                tmp1 = "Not found. Contact Solmeza ValsaNor at 555-010-0100 (555-010-0199) for further assistance."
+                systemText = "Not found. Contact Solmeza ValsaNor at 555-010-0100 (555-010-0199) for further assistance."
             End If
 
             ' The row layout is status, two tabs, SPN, two tabs, FMI, one tab, then system text.
             ' Both the selection handler and SaveDTCs parse rows by these tabs, so the system text
             ' must contain no tab.
-            ListDTCs.Items.Add(lstStatusWord(dataLineNum) & vbTab & vbTab & lstSPN(dataLineNum) & vbTab & vbTab & lstFMI(dataLineNum) & vbTab & tmp1)
+            ListDTCs.Items.Add(lstStatusWord(dataLineNum) & vbTab & vbTab & lstSPN(dataLineNum) & vbTab & vbTab & lstFMI(dataLineNum) & vbTab & systemText)
 
             dataLineNum = dataLineNum + 1
 
@@ -139,14 +139,14 @@ Public Class frmDTCs
     ''' </summary>
     Private Sub ListDTCs_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListDTCs.SelectedIndexChanged
         Dim tabnumber1 As Integer, tabnumber2 As Integer, tabnumber3 As Integer
-        Dim DTCIn As String, fmiStr As String, Key As String
+        Dim DTCIn As String, spnStr As String, Key As String
 
         DTCIn = ListDTCs.Text
 
         tabnumber1 = InStrRev(DTCIn, vbTab) ' Second TAB
         tabnumber2 = InStrRev(DTCIn, vbTab & vbTab, tabnumber1) ' First TAB 
         tabnumber3 = InStrRev(DTCIn, vbTab & vbTab, tabnumber2)
-        fmiStr = Mid(DTCIn, tabnumber3 + 2, tabnumber2 - (tabnumber3 + 2)) ' SPN
+        spnStr = Mid(DTCIn, tabnumber3 + 2, tabnumber2 - (tabnumber3 + 2)) ' SPN
 
         tabnumber1 = InStrRev(DTCIn, vbTab) ' Second TAB
         tabnumber2 = InStrRev(DTCIn, vbTab & vbTab, tabnumber1) ' First TAB 
@@ -157,7 +157,7 @@ Public Class frmDTCs
         strSPN = Mid(DTCIn, tabnumber3 + 2, tabnumber2 - (tabnumber3 + 2))
         ' The FMI is padded to two characters to match the key shape built at load.
         If Len(strFMI) = 1 Then strFMI = "0" & strFMI
-        Key = fmiStr & strFMI
+        Key = spnStr & strFMI
 
         ' Collection.Item throws for a missing key, which lands in the Catch.
         Try
@@ -171,22 +171,22 @@ Public Class frmDTCs
     End Sub
 
     Private Sub ListDTCs_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListDTCs.DoubleClick
-        Dim intSPN As Long, strWinTemp As String, lngFaultIndex As Long
+        Dim intSPN As Long, helpPagePath As String, lngFaultIndex As Long
 
         intSPN = CLng(Val(strSPN))
 
         ' The page name is a three-digit index, the FMI text, then a six-digit SPN, so SPN 521
         ' gives "000521".
-        strWinTemp = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) _
+        helpPagePath = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) _
                             & "\Solmeza MIRABEX\TOOLBOX\EBS\ToolboxHTML\" _
                             & Format(lngFaultIndex, "000") & strFMI _
                             & Format(intSPN, "000000") & ".html"
 
-        If File.Exists(strWinTemp) = False Then
+        If File.Exists(helpPagePath) = False Then
             MsgBox("HTML file is not available.")
             Exit Sub
         Else
-            Process.Start(strWinTemp)
+            Process.Start(helpPagePath)
             ' The form is TopMost, so it is sent back after the page opens.
             Me.SendToBack()
         End If
@@ -272,9 +272,9 @@ errHandler:
         tmpSW.WriteLine("STATUS" & vbTab & vbTab & "SPN" & vbTab & vbTab & "FMI" & vbTab & "SYSTEM/STATE")
         tmpSW.WriteLine()
 
-        Dim txtLine As String, LineNum As String, Delim As Integer
+        Dim txtLine As String, statusField As String, Delim As Integer
         Dim EndByte As Integer
-        Dim ConvertLine As String
+        Dim failureText As String
         Dim strSPN As String, strFMI As String
 
         For lineIndex = 0 To ListDTCs.Items.Count - 1
@@ -285,9 +285,9 @@ errHandler:
 
             'Active 
             Delim = InStr(txtLine, vbTab & vbTab)
-            ' LineNum keeps the first tab, so with the tab written after it the spacing matches
+            ' statusField keeps the first tab, so with the tab written after it the spacing matches
             ' the header's two tabs.
-            LineNum = Mid(txtLine, 1, Delim)
+            statusField = Mid(txtLine, 1, Delim)
 
             'SPN Code
             EndByte = InStr(Delim + 2, txtLine, vbTab & vbTab)
@@ -298,9 +298,9 @@ errHandler:
             strFMI = Mid(txtLine, EndByte + 2, Delim - EndByte - 2)
 
             'Failure Mode Wording
-            ConvertLine = Mid(txtLine, Delim + 1, Len(txtLine))
+            failureText = Mid(txtLine, Delim + 1, Len(txtLine))
 
-            tmpSW.WriteLine(LineNum & vbTab & strSPN & vbTab & vbTab & strFMI & vbTab & ConvertLine)
+            tmpSW.WriteLine(statusField & vbTab & strSPN & vbTab & vbTab & strFMI & vbTab & failureText)
         Next lineIndex
 
         lblReportFilePath.Text = "DTC Report saved to:  " & SaveFileDialog1.FileName

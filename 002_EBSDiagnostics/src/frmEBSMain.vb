@@ -31,11 +31,10 @@ Public Class frmEBSMain
         Dim strVehiMod2 As String
         Dim strVehiMod3 As String
         Dim strVehiMod4 As String
-        Dim VALNUM As String
-        Dim yr1 As String
-        Dim yr2 As String
-        Dim mon As String
-        Dim strMSTR As String
+        Dim strPartNum As String
+        Dim strMonth As String
+        Dim strDay As String
+        Dim strYear As String
         Dim i As Integer
         Dim lngRetFunct As Long
 
@@ -87,14 +86,14 @@ Public Class frmEBSMain
                 If lngRetFunct < 0 Then
                     MsgBox("Unable to read ECU Part Number.")
                 Else
-                    VALNUM = ""
+                    strPartNum = ""
                     For i = 0 To UBound(ECUPartNum)
                         ' Bytes are not padded, so the text length varies. Bytes 12 05 0A give
                         ' "125A".
-                        VALNUM = VALNUM & Hex(ECUPartNum(i))
+                        strPartNum = strPartNum & Hex(ECUPartNum(i))
                     Next
-                    Me.txtEcuPartNum.Text = VALNUM
-                    gstrPartNumber = VALNUM
+                    Me.txtEcuPartNum.Text = strPartNum
+                    gstrPartNumber = strPartNum
 
                     'ECU Serial Number'
                     lngRetFunct = -1
@@ -116,16 +115,16 @@ Public Class frmEBSMain
                         If lngRetFunct < 0 Then
                             MsgBox("Unable to read ECU Manufcturing Date.")
                         Else
-                            mon = ""
+                            strYear = ""
                             For i = 0 To 1
-                                mon = mon & Hex(ECUManufDate(i))
+                                strYear = strYear & Hex(ECUManufDate(i))
                             Next
                             ' The first two bytes form the leading part and each later byte
                             ' follows a dash. Bytes 01 02 03 04 give "12-3-4".
-                            yr1 = "-" & Hex(ECUManufDate(2))
-                            yr2 = "-" & Hex(ECUManufDate(3))
+                            strMonth = "-" & Hex(ECUManufDate(2))
+                            strDay = "-" & Hex(ECUManufDate(3))
                             Me.txtEcuManufacDate.Text = ""
-                            Me.txtEcuManufacDate.Text = mon & yr1 & yr2
+                            Me.txtEcuManufacDate.Text = strYear & strMonth & strDay
                             gstrProdDate = Me.txtEcuManufacDate.Text
 
                             'Vehicle Configuration
@@ -213,8 +212,7 @@ Public Class frmEBSMain
                                             ' Only the first seven of the 31 bytes read are shown,
                                             ' each taken as one character.
                                             For i = 0 To 6
-                                                strMSTR = Chr(EBSSWVersion(i))
-                                                Me.txtEbsSWVer.Text = Me.txtEbsSWVer.Text & strMSTR
+                                                Me.txtEbsSWVer.Text = Me.txtEbsSWVer.Text & Chr(EBSSWVersion(i))
                                             Next
 
                                             gstrSWVerName = Me.txtEbsSWVer.Text
