@@ -101,9 +101,9 @@ static int load_unit(void)
 }
 
 /* The unit's own seed-to-key rule; the same rule checks the key that SendKey2B receives. */
-static uint32_t key_for(unsigned char mode, uint32_t s)
+static uint32_t key_for(unsigned char diag_session, uint32_t s)
 {
-    uint32_t k = (s ^ ((uint32_t)mode << 8 | mode)) & 0xFFFF;
+    uint32_t k = (s ^ ((uint32_t)diag_session << 8 | diag_session)) & 0xFFFF;
     k = ((k << 5) | (k >> 11)) & 0xFFFF;
     return (k * 0x9E37u + 0x01D3u) & 0xFFFF;
 }
