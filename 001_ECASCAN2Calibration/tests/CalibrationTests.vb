@@ -4,7 +4,7 @@ Imports System.Threading
 Imports ECAS_CAN2_Calibration
 
 ''' <summary>
-''' Jobs 001.2-001.7 through the program's own forms, against the J1939Diag.dll stand-in and its
+''' The calibration jobs through the program's own forms, against the J1939Diag.dll stand-in and its
 ''' unit description stubs/units/ecas_can2.txt.
 ''' </summary>
 Public Class CalibrationTests

@@ -15,7 +15,6 @@ Public Class UiRunner
     Public ReadOnly Answers As New Queue(Of MsgBoxResult)
     ''' <summary>Called on every timer tick with each open form that is not a message box.</summary>
     Public OnTick As Action(Of Form)
-    Public Ticks As Integer
 
     Public Sub Run(ByVal action As Action, Optional ByVal timeoutSeconds As Integer = 60)
         Dim failure As Exception = Nothing
@@ -39,7 +38,6 @@ Public Class UiRunner
     End Sub
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
-        Ticks += 1
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If f.GetType().Name = "MessageBoxForm" Then
                 Dim fld As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports EBSDiagnostics
 
 ''' <summary>
-''' Jobs 002.1-002.9, driven through the forms against the J1939DIAG_UDS stand-in and its EBS unit
+''' The diagnostic jobs, driven through the forms against the J1939DIAG_UDS stand-in and its EBS unit
 ''' (stubs/units/ebs.txt).
 ''' </summary>
 Public Class EBSTests
@@ -43,7 +43,7 @@ Public Class EBSTests
     End Function
 
     <Fact>
-    Public Sub Job1_ConnectShowsTheUnitsIdentification()
+    Public Sub ConnectShowsTheUnitsIdentification()
         Dim ui As New UiRunner, shown As String() = Nothing
         ui.Run(Sub()
                    Using f As New frmEBSMain
@@ -56,7 +56,7 @@ Public Class EBSTests
     End Sub
 
     <Fact>
-    Public Sub Job1_AdapterAndConnectionMessages()
+    Public Sub AdapterAndConnectionMessages()
         Using key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Solmeza MIRABEX\Solmeza MIRABEX PC Diagnostics")
             key.DeleteValue("Vendor", False)
         End Using
@@ -84,7 +84,7 @@ Public Class EBSTests
     End Sub
 
     <Fact>
-    Public Sub Job2_KeepAliveReportsALostLink()
+    Public Sub KeepAliveReportsALostLink()
         Dim ui As New UiRunner, interval As Integer, running As Boolean
         ui.Run(Sub()
                    Using f As New frmEBSMain
@@ -117,7 +117,7 @@ Public Class EBSTests
     End Sub
 
     <Fact>
-    Public Sub Job3_AdapterSelectionReloadsExitAndCloseDisconnect()
+    Public Sub AdapterSelectionReloadsExitAndCloseDisconnect()
         Dim reloaded As String = Nothing, exited As Boolean, closed As Boolean, link As Long
         Dim ui As New UiRunner
         WithAdapterSelection(ui, Sub()
@@ -144,7 +144,7 @@ Public Class EBSTests
     End Sub
 
     <Fact>
-    Public Sub Job4_ListsFaultsWithTextsAndCounts()
+    Public Sub ListsFaultsWithTextsAndCounts()
         Dim rows As String() = Nothing, counts As String() = Nothing
         Dim ui = OnDTCs(Sub(d)
                             rows = d.ListDTCs.Items.Cast(Of String).ToArray()
@@ -160,7 +160,7 @@ Public Class EBSTests
     End Sub
 
     <Fact>
-    Public Sub Job5_SelectExplainsAndDoubleClickOpensTheHelpPage()
+    Public Sub SelectExplainsAndDoubleClickOpensTheHelpPage()
         Dim html As String = HtmlDir & "00004000158.html"
         If File.Exists(html) Then File.Delete(html)
         Dim explained As String = Nothing, unknown As String = Nothing, opened As Boolean
@@ -189,7 +189,7 @@ Public Class EBSTests
     End Sub
 
     <Fact>
-    Public Sub Job6_ClearEmptiesTheList()
+    Public Sub ClearEmptiesTheList()
         Dim left As Integer = -1
         Dim ui = OnDTCs(Sub(d)
                             d.btnClearFaults.PerformClick()
@@ -204,7 +204,7 @@ Public Class EBSTests
     End Function
 
     <Fact>
-    Public Sub Job7_WritesTheReport()
+    Public Sub WritesTheReport()
         Dim target As String = Path.Combine(Path.GetTempPath(), "ebs-dtc-report.txt")
         File.Delete(target)
         Dim typed As Boolean, saved As String = Nothing
@@ -229,7 +229,7 @@ Public Class EBSTests
     End Sub
 
     <Fact>
-    Public Sub Job8_ClearMemoryBits()
+    Public Sub ClearMemoryBits()
         Dim before As String = Nothing, after As String = Nothing
         Dim ui As New UiRunner With {.Answer = MsgBoxResult.Yes}
         ui.Run(Sub()
@@ -247,7 +247,7 @@ Public Class EBSTests
     End Sub
 
     <Fact>
-    Public Sub Job9_HelpMenu()
+    Public Sub HelpMenu()
         Dim guide As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "/Solmeza MIRABEX/TOOLBOX/EBS/ToolboxHTML/Documents/TP15143.pdf"
         If File.Exists(guide) Then File.Delete(guide)
         Dim texts As New List(Of String), opened As Boolean

@@ -4,7 +4,7 @@ Imports System.Text
 Imports AltaVan
 
 ''' <summary>
-''' Jobs 005.1-005.3, run through frmMain against the AltaVan unit of the J1939DIAG_UDS stand-in
+''' The programming jobs, run through frmMain against the AltaVan unit of the J1939DIAG_UDS stand-in
 ''' (stubs/units/altavan.txt), and the rules that decide PASS or FAIL.
 ''' </summary>
 Public Class AltaVanTests
@@ -105,7 +105,7 @@ Public Class AltaVanTests
     End Function
 
     <Fact>
-    Public Sub Job1_ProgrammingRunWritesTheUnitAndMarksTheFileUsed()
+    Public Sub ProgrammingRunWritesTheUnitAndMarksTheFileUsed()
         ' The file is also left in stubs/bin for the start command (README).
         Dim sample As String = Par("altavan.e4")
         IO.File.Copy(sample, Path.Combine(StubsBin, "altavan.e4"), True)
@@ -135,7 +135,7 @@ Public Class AltaVanTests
     End Sub
 
     <Fact>
-    Public Sub Job2_EachRefusalFailsWithItsCode()
+    Public Sub EachRefusalFailsWithItsCode()
         AssertFails(Run(Par("b8.e4", "P,MODULE,R,E2")), "(Error: B8)")
         AssertFails(Run(Par("b9.e4", "P,E4-PART-NUM,R,4008650580")), "(Error: B9)")
         AssertFails(Run(Par("b10.e4", "P,VIN,R,9ZZAV0E40RS000099")), "(Error: B10)")
@@ -165,7 +165,7 @@ Public Class AltaVanTests
     End Sub
 
     <Fact>
-    Public Sub Job3_KeepAliveThenExit()
+    Public Sub KeepAliveThenExit()
         Dim kept As String() = Nothing, lost As String() = Nothing, closed As Boolean
         Run(Par("b9.e4", "P,E4-PART-NUM,R,4008650580"), after:=Sub(f)
                                                                     f.Timer1.Interval = 50

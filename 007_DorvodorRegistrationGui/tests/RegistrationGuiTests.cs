@@ -69,7 +69,7 @@ namespace Dorvodor.Registration.Gui.Tests
         }
 
         [Fact]
-        public void Job1_RunWalksLanguageProductKeyAndBothRegistrationsToTheRefusals()
+        public void RunWalksLanguageProductKeyAndBothRegistrationsToTheRefusals()
         {
             bool registered = false, offline = false, result = true;
             RegistrationAccess.Instance.RegisteredCompleted += (s, e) => registered = true;
@@ -215,7 +215,7 @@ namespace Dorvodor.Registration.Gui.Tests
         }
 
         [Fact]
-        public void Job2_RenewActivationCodeAndExpiredLicenseAreRefused()
+        public void RenewActivationCodeAndExpiredLicenseAreRefused()
         {
             string activation = null, renewal = null;
             bool renewed = true;
@@ -255,7 +255,7 @@ namespace Dorvodor.Registration.Gui.Tests
         }
 
         [Fact]
-        public void Job3_UpdateChecksReportTheServicesRefusal()
+        public void UpdateChecksReportTheServicesRefusal()
         {
             string updater = null, wizardStep = null;
             ui.OnTick = form =>
@@ -297,7 +297,7 @@ namespace Dorvodor.Registration.Gui.Tests
         }
 
         [Fact]
-        public void Job4_DeactivationIsDeclinedByTheService()
+        public void DeactivationIsDeclinedByTheService()
         {
             string answer = null;
             ui.OnTick = form =>
@@ -320,7 +320,7 @@ namespace Dorvodor.Registration.Gui.Tests
         }
 
         [Fact]
-        public void Job5_ClockSetBackWhileRunningIsPromptedThreeTimesThenAFault()
+        public void ClockSetBackWhileRunningIsPromptedThreeTimesThenAFault()
         {
             FieldInfo reference = typeof(RegistrationAccess).GetField("runtimeClockReference", BindingFlags.NonPublic | BindingFlags.Instance);
             reference.SetValue(RegistrationAccess.Instance, DateTime.Now.AddHours(48));

@@ -61,8 +61,8 @@ namespace Dorvodor.Registration.Gui.Tests
             {
                 if (form.GetType().Name == "MessageBoxForm")
                 {
-                    FieldInfo text = form.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance);
-                    Messages.Add((string)text.GetValue(form));
+                    FieldInfo textField = form.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance);
+                    Messages.Add((string)textField.GetValue(form));
                     form.DialogResult = Answer;
                 }
                 else if (OnTick != null && form.Visible)
