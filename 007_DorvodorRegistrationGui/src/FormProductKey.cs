@@ -78,9 +78,7 @@ namespace Dorvodor.Registration.Gui
             }
             else if (result == DialogResult.Abort) // Show form to allow user to enter activation code
             {
-                string successfulRegistrationMessage = Strings.ActivationSuccessful;
-                    
-                return new FormActivationCode(this, successfulRegistrationMessage);
+                return new FormActivationCode(this, Strings.ActivationSuccessful);
             }
             else if (result == DialogResult.No) // Show previous view
             {
@@ -301,7 +299,7 @@ namespace Dorvodor.Registration.Gui
 
             TextBox textBoxCurrentSection = sender as TextBox;
             // Tag holds the section index as a string ("0" to "2").
-            int sectionLength = codeEntryHelper.GetSectionLength(Convert.ToInt16(textBoxCurrentSection.Tag));
+            int sectionLength = codeEntryHelper.GetSectionLength(Convert.ToInt32(textBoxCurrentSection.Tag));
 
             // When a section is already full, a non-backspace key with the caret at the end is
             // swallowed. With the caret inside the text, the key is let through.

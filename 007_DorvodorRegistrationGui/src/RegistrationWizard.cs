@@ -264,11 +264,9 @@ namespace Dorvodor.Registration.Gui
         {
             Form form = null;
 
-            FormCollection openForms = Application.OpenForms;
-
             // Returns the first top-level form in open order, or null when none is open. Callers
             // pass null on as a MessageBox owner.
-            foreach (Form f in openForms)
+            foreach (Form f in Application.OpenForms)
             {
                 if (f.TopLevel == true)
                 {
@@ -323,7 +321,6 @@ namespace Dorvodor.Registration.Gui
             // Invoke cannot be used.
             applicationNotRegisteredControl = new Control();
             applicationNotRegisteredControl.CreateControl();
-            var hdl = applicationNotRegisteredControl.IsHandleCreated;
         }
 
         /// <summary>

@@ -12,7 +12,7 @@ namespace Dorvodor.Registration.Gui
 
     #endregion
 
-    #region Cod
+    #region Code
 
     /// <summary>Class providing the implementation for all registration wizard views.</summary>
     internal class WizardView : Form, IWizardView

@@ -350,21 +350,21 @@ namespace Dorvodor.Registration.API
 		}
 
 		/// <summary>
-		/// Given a string representing the ISO 3166-1 abbreviation for a country's name, this
+		/// Given a string representing the language code (culture name, for example "en"), this
 		/// method will return appropriate the Dorvodor customer service phone number. If the value
-		/// for the country code is not found, the default value for the appropriate phone number.
+		/// for the language code is not found, the default value for the appropriate phone number.
 		/// <br/>
 		/// If the value is not found anywhere in the file, then the value 1-800-555-0100 is returned.
 		/// </summary>
-		/// <param name="countryCode">a string representing the ISO 3166-1 abbreviation for a country's name</param>
-		/// <returns>appropriate phone number for the given country code</returns>
-		private string GetCustomerServicePhoneNumber(string countryCode)
+		/// <param name="languageCode">a string representing the language code (culture name) the customer has selected</param>
+		/// <returns>appropriate phone number for the given language code</returns>
+		private string GetCustomerServicePhoneNumber(string languageCode)
 		{
 			// This default is returned for a null or empty code, for a code missing from the list,
 			// and for any failure while the list is built.
 			string phoneNumber = "1-800-555-0100";
 
-			if (string.IsNullOrEmpty(countryCode) == false)
+			if (string.IsNullOrEmpty(languageCode) == false)
 			{
 				try
 				{
@@ -373,11 +373,11 @@ namespace Dorvodor.Registration.API
 					// The indexer throws KeyNotFoundException for a missing key. It matches
 					// case-sensitively, so "US" does not find "us". The catch below keeps the
 					// default number.
-					phoneNumber = this.customerServicePhoneList[countryCode];
+					phoneNumber = this.customerServicePhoneList[languageCode];
 				}
 				catch
 				{
-					// Value for countryCode was not found in the file...
+					// Value for languageCode was not found in the file...
 					if (string.IsNullOrEmpty(phoneNumber) == true)
 					{
 						phoneNumber = "1-800-555-0100";

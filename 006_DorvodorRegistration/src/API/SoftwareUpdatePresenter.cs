@@ -26,7 +26,7 @@ namespace Dorvodor.Registration.API
             view.CancelEvent += new EventHandler(SoftwareUpdateView_Cancel);
             view.StartUpdateEvent += new EventHandler(SoftwareUpdateView_StartUpdate);
 
-            SoftwareUpdateAccess.Instance.NewVersionAlreadyDownloaded += new EventHandler(NewVersionAreadyDownloaded);
+            SoftwareUpdateAccess.Instance.NewVersionAlreadyDownloaded += new EventHandler(NewVersionAlreadyDownloaded);
             SoftwareUpdateAccess.Instance.DownloadProgress += new EventHandler<DownloadProgressChangedEventArgs>(DownloadProgressChange);
             SoftwareUpdateAccess.Instance.SoftwareDownloadSucceeded += new EventHandler(DownloadSucceeded);
             SoftwareUpdateAccess.Instance.SoftwareDownloadFailed += new EventHandler(DownloadFailed);
@@ -101,7 +101,7 @@ namespace Dorvodor.Registration.API
             SoftwareUpdateAccess.Instance.InvokeUpdateAction();
         }
 
-        private void NewVersionAreadyDownloaded(object sender, EventArgs e)
+        private void NewVersionAlreadyDownloaded(object sender, EventArgs e)
         {
             view.PromptToInstallUpdates();
         }
@@ -146,7 +146,7 @@ namespace Dorvodor.Registration.API
 
         private void DisconnectEvents()
         {
-            SoftwareUpdateAccess.Instance.NewVersionAlreadyDownloaded -= new EventHandler(NewVersionAreadyDownloaded);
+            SoftwareUpdateAccess.Instance.NewVersionAlreadyDownloaded -= new EventHandler(NewVersionAlreadyDownloaded);
             SoftwareUpdateAccess.Instance.DownloadProgress -= new EventHandler<DownloadProgressChangedEventArgs>(DownloadProgressChange);
             SoftwareUpdateAccess.Instance.SoftwareDownloadSucceeded -= new EventHandler(DownloadSucceeded);
             SoftwareUpdateAccess.Instance.SoftwareDownloadFailed -= new EventHandler(DownloadFailed);

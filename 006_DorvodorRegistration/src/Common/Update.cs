@@ -408,7 +408,7 @@ namespace Dorvodor.Registration.API
                 return new Version();
 
             // Check if the folder contain a valid version file
-            var versionFiles = folder.GetFiles( "Version.xml" );
+            var versionFiles = folder.GetFiles( Paths.VersionFilename );
 
             if ( versionFiles.Count() == 1 &&  versionFiles[0].Exists )
             {
@@ -461,8 +461,7 @@ namespace Dorvodor.Registration.API
                 // Otherwise you will get UnauthorizedAccessException.
                 if ((attributes & FileAttributes.ReadOnly) == FileAttributes.ReadOnly)
                 {
-                    attributes = FileAttributes.Normal;
-                    directoryInfo.Attributes = attributes;
+                    directoryInfo.Attributes = FileAttributes.Normal;
                 }
             }
         }
@@ -474,7 +473,7 @@ namespace Dorvodor.Registration.API
             var diskVersionFolder = new DirectoryInfo(Paths.Instance.GetFolderPath(Paths.Folder.CurrentVersion));
 
             // Check if the folder contain a valid version file
-            var versionFiles = diskVersionFolder.GetFiles("Version.xml");
+            var versionFiles = diskVersionFolder.GetFiles(Paths.VersionFilename);
 
             if (versionFiles.Count() == 1 && versionFiles[0].Exists)
             {

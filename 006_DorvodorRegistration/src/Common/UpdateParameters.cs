@@ -263,7 +263,7 @@ namespace Dorvodor.Registration.Common
         /// </summary>
         public void CreateVersionFile(string folderPath)
         {
-            string filename = Path.Combine(folderPath, "Version.xml");
+            string filename = Path.Combine(folderPath, Paths.VersionFilename);
             XmlSerializer serializer =
                 new XmlSerializer(typeof(UpdateVersion));
 

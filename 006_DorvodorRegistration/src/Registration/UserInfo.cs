@@ -309,21 +309,21 @@ namespace Dorvodor.Registration.Registration
                 
                 using (Stream stream = File.Open(Paths.Instance.GetUserDataPath(), FileMode.Open))
                 {
-                    using (XmlTextReader xmlInputDataFile = new XmlTextReader(stream))
+                    using (XmlTextReader xmlReader = new XmlTextReader(stream))
                     {
-                        xmlInputDataFile.DtdProcessing = DtdProcessing.Prohibit;
+                        xmlReader.DtdProcessing = DtdProcessing.Prohibit;
                         // Moves to the root element; its attributes are the field values and child
                         // content is ignored.
-                        xmlInputDataFile.MoveToContent();
+                        xmlReader.MoveToContent();
 
                         // A root with no attributes still runs the loop once, adding the element
                         // name as a key.
-                        xmlInputDataFile.MoveToFirstAttribute();
+                        xmlReader.MoveToFirstAttribute();
                         do
                         {
                             // A repeated attribute name throws ArgumentException from Add.
-                            userInfoList.Add(xmlInputDataFile.Name, xmlInputDataFile.Value);
-                        } while (xmlInputDataFile.MoveToNextAttribute());
+                            userInfoList.Add(xmlReader.Name, xmlReader.Value);
+                        } while (xmlReader.MoveToNextAttribute());
                     }
                 }
 
@@ -346,17 +346,17 @@ namespace Dorvodor.Registration.Registration
             Paths.CreateReadWriteFile(Paths.Instance.GetUserDataPath());
             using (Stream stream = File.Open(Paths.Instance.GetUserDataPath(), FileMode.Open))
             {
-                using (XmlTextWriter xmlInputDataFile = new XmlTextWriter(stream, System.Text.Encoding.UTF8)) 
+                using (XmlTextWriter xmlWriter = new XmlTextWriter(stream, System.Text.Encoding.UTF8)) 
                 {
-                    xmlInputDataFile.WriteStartElement("UserInfo");
+                    xmlWriter.WriteStartElement("UserInfo");
 
                     // SortedList enumerates in key order, so attributes are written sorted by key.
                     foreach (KeyValuePair<string, string> entry in userInfoList)
                     {
-                        xmlInputDataFile.WriteAttributeString(entry.Key, entry.Value);
+                        xmlWriter.WriteAttributeString(entry.Key, entry.Value);
                     }
 
-                    xmlInputDataFile.WriteEndElement();
+                    xmlWriter.WriteEndElement();
                 }
             }
         }
@@ -388,7 +388,7 @@ namespace Dorvodor.Registration.Registration
         private bool IsValidCountryCode(string countryCode)
         {
             // Only the length is checked, not whether the code is a real country.
-            return !String.IsNullOrEmpty(countryCode) && countryCode.Length == 2;
+            return !String.IsNullOrEmpty(countryCode) && countryCode.Length == FieldLengthCountry;
         }
     }
 }
