@@ -21,49 +21,49 @@ Public Class frmDTCs
     Private tempFirstDec, tempLastDec As Integer
     Private tempFirstF, tempLastF As Double
     ' The same values in the chosen units, as shown
-    Private numericValueFHostFirstMile, numericValueFHostLastMile As Double
-    Private numericValueFirstFM, numericValueLastFM As Double
+    Private firstSpeedShown, lastSpeedShown As Double
+    Private firstOdometerShown, lastOdometerShown As Double
 
     Private Sub frmDTCs_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Dim inError As Boolean              ' Denotes whether a DTC was found in the known list of DTCs
+        Dim dtcKnown As Boolean              ' Denotes whether a DTC was found in the known list of DTCs
         Dim I As Integer
         Dim J As Integer
-        Dim tempFault As String
-        Dim tempFaultB As Integer           ' Number of active faults
-        Dim nFaults As Integer              ' Number of stored faults
+        Dim statusDigit As String
+        Dim activeCount As Integer           ' Number of active faults
+        Dim storedCount As Integer              ' Number of stored faults
         Dim nIndex As Integer
-        Dim tRow As Integer
-        Dim nextLineSpan As Integer = 4      ' Number of fault bytes per DTC in the ECU message
+        Dim faultCount As Integer
+        Dim bytesPerFault As Integer = 4      ' Number of fault bytes per DTC in the ECU message
 
-        nFaults = 0
-        tempFaultB = 0
+        storedCount = 0
+        activeCount = 0
         ListDTCs.Items.Clear()
         lblNameofFailure.Text = ""
 
         ' Loop around the length of the array to make sure we did not read more 
         ' faults than the array can handle.  Make the DTC array larger if required
         Do
-            If (tRow * nextLineSpan) > UBound(lstFaultBytes) Then
+            If (faultCount * bytesPerFault) > UBound(lstFaultBytes) Then
                 ' -- resize the array in correlation to the amount of faults returned by the ECU
-                ReDim lstFaultBytes((tRow * nextLineSpan) - 1)
+                ReDim lstFaultBytes((faultCount * bytesPerFault) - 1)
             End If
 
             ' calling this way to avoid comm timeout of 503
             Threading.Thread.Sleep(100)
 
-            tRow = DLLFunctions.ReadAllFaults(UBound(lstFaultBytes), lstFaultBytes(0))
+            faultCount = DLLFunctions.ReadAllFaults(UBound(lstFaultBytes), lstFaultBytes(0))
 
             ' A negative count means the read failed and zero means no faults. Both leave the list
             ' empty because it was cleared above, and the count labels keep their previous text.
-            If tRow < 0 Then
+            If faultCount < 0 Then
                 MsgBox("Unable to read ECU faults.")
                 Exit Sub
-            ElseIf tRow = 0 Then
+            ElseIf faultCount = 0 Then
                 MsgBox("No faults detected.")
                 Exit Sub
             End If
-        Loop While (tRow * nextLineSpan) > UBound(lstFaultBytes)
+        Loop While (faultCount * bytesPerFault) > UBound(lstFaultBytes)
 
         ' Instantiate a collection structure to the DTC list passed from the TEC file
         ' Please note, this file will have to be updated if there are any change in DTC definitions
@@ -74,26 +74,26 @@ Public Class frmDTCs
         modLoadDTCs.LoadDTCs(DTCs)
 
         ' -- Redefine the DTC, status, and status word arrays to hold all reported DTCs
-        ReDim lstDTC(tRow - 1)
-        ReDim lstStatus(tRow - 1)
-        ReDim lstSPN(tRow - 1)
-        ReDim lstFMI(tRow - 1)
-        ReDim lstStatusWord(tRow - 1)
+        ReDim lstDTC(faultCount - 1)
+        ReDim lstStatus(faultCount - 1)
+        ReDim lstSPN(faultCount - 1)
+        ReDim lstFMI(faultCount - 1)
+        ReDim lstStatusWord(faultCount - 1)
         Dim explainedMsgAbbrev As String   ' Returns error message from the aryExplainedErrors array
-        Dim Temp_Fault As String
+        Dim strPad As String
 
-        Temp_Fault = ""
+        strPad = ""
         ' Each record is four bytes: DTC high, DTC low, failure mode, status. The Step 4 here and
-        ' the I * 4 in the selection handler must stay equal to nextLineSpan.
-        For I = 0 To (tRow * nextLineSpan) - 1 Step 4    ' -- Cycle through the message 4 bytes at a time
+        ' the I * 4 in the selection handler must stay equal to bytesPerFault.
+        For I = 0 To (faultCount * bytesPerFault) - 1 Step 4    ' -- Cycle through the message 4 bytes at a time
             ' -- MSB of DTC
-            lstDTC(J) = TwoDigitHex(Temp_Fault, Hex(lstFaultBytes(I)))
+            lstDTC(J) = TwoDigitHex(strPad, Hex(lstFaultBytes(I)))
             ' -- LSB of DTC
-            lstDTC(J) = lstDTC(J) + TwoDigitHex(Temp_Fault, Hex(lstFaultBytes(I + 1)))
+            lstDTC(J) = lstDTC(J) + TwoDigitHex(strPad, Hex(lstFaultBytes(I + 1)))
             ' -- Failure mode indicator
-            lstDTC(J) = lstDTC(J) + TwoDigitHex(Temp_Fault, Hex(lstFaultBytes(I + 2)))
+            lstDTC(J) = lstDTC(J) + TwoDigitHex(strPad, Hex(lstFaultBytes(I + 2)))
             ' -- Status byte
-            lstStatus(J) = TwoDigitHex(Temp_Fault, Hex(lstFaultBytes(I + 3)))
+            lstStatus(J) = TwoDigitHex(strPad, Hex(lstFaultBytes(I + 3)))
 
             ' -- Convert the DTC into the SPN/FMI fields
             ConvertDTCToSPNFMI(lstDTC(J), lstSPN(J), lstFMI(J))
@@ -102,29 +102,29 @@ Public Class frmDTCs
             lstDTC(J) = Mid(lstDTC(J), 1, 4) & lstFMI(J)
 
             '' Calculate Active Faults
-            tempFault = Mid(lstStatus(J), 2, 1)
+            statusDigit = Mid(lstStatus(J), 2, 1)
             ' -- We determine whether the DTC is active or stored based on the status code.
             ' -- Different status codes designate different statuses, but the even numbers imply stored faults.
-            Select Case tempFault
+            Select Case statusDigit
                 ' Only the second hex digit of the status text is tested, so the status must be
                 ' two digits. An even digit (low bit clear) counts as Stored. Example: "2B" ends
                 ' in B, which is odd, so Active; "08" ends in 8, so Stored.
                 Case "0", "2", "4", "6", "8", "A", "C", "E"
                     ' -- These are stored faults
                     lstStatusWord(J) = "Stored"
-                    nFaults = nFaults + 1
+                    storedCount = storedCount + 1
                 Case Else
                     ' -- These are active faults
                     lstStatusWord(J) = "Active"
-                    tempFaultB = tempFaultB + 1
+                    activeCount = activeCount + 1
             End Select
 
 
             ' -- Test the validity of the DTC by seeing if the defined set of DTCs includes the current DTC
-            Call CollItemExists(DTCs, lstDTC(J), inError)
+            Call CollItemExists(DTCs, lstDTC(J), dtcKnown)
             ' The key lookup below runs only on this branch, so a code absent from DTCs is never
             ' used as an index.
-            If inError Then
+            If dtcKnown Then
                 ' -- if the DTC is in the defined set of DTCs, load up the DTC errors that match the 
                 ' -- explanations in the explained errors file.
                 Call LoadDTCErrors(aryDTCErrors)
@@ -145,8 +145,8 @@ Public Class frmDTCs
             ' -- the I cycle counter.
             J = J + 1
         Next I
-        lblNumActive.Text = tempFaultB
-        lblNumStored.Text = nFaults
+        lblNumActive.Text = activeCount
+        lblNumStored.Text = storedCount
     End Sub
 
     ' -- This listbox controls the data that appears in the extended information for a given DTC
@@ -156,10 +156,10 @@ Public Class frmDTCs
         Dim str1 As String              ' -- String read from the ListBox control
         Dim strDTC1 As String
         Dim strDTC2 As String
-        Dim strFirstOccurrenceHex As String
-        Dim iFirstOccurrence As String
-        Dim strLastOccurrenceHex As String
-        Dim iLastOccurrence As String
+        Dim strOccurrenceCountHex As String
+        Dim occurrenceCount As String
+        Dim strIgnitionCyclesHex As String
+        Dim ignitionCycles As String
         Dim I As Integer
         Dim pos1, pos2, pos3 As Integer
         Dim byLength As Long
@@ -214,22 +214,22 @@ Public Class frmDTCs
             Exit Sub
         End If
 
-        strFirstOccurrenceHex = Hex(byStatusBytes(7))
+        strOccurrenceCountHex = Hex(byStatusBytes(7))
         ' Hex followed by parsing in base 16 returns the byte's value, e.g. 0x1A gives "1A" and
         ' then 26. Bytes 7 and 8 fill Occurrences and the ignition-cycle count.
-        iFirstOccurrence = Convert.ToInt32(strFirstOccurrenceHex, 16)
+        occurrenceCount = Convert.ToInt32(strOccurrenceCountHex, 16)
 
-        strLastOccurrenceHex = Hex(byStatusBytes(8))
-        iLastOccurrence = Convert.ToInt32(strLastOccurrenceHex, 16)
+        strIgnitionCyclesHex = Hex(byStatusBytes(8))
+        ignitionCycles = Convert.ToInt32(strIgnitionCyclesHex, 16)
 
         Dim freezeFrame(97) As Byte
-        Dim byFreezeFrame As Integer = 255
+        Dim freezeFrameRecord As Integer = 255
 
         ' calling this way to avoid comm timeout of 503
         Threading.Thread.Sleep(50)
 
         ' freezeFrame holds 98 bytes; the highest offset read below is 85.
-        frameLength = DLLFunctions.ReadFreezeFrame(faultByte0, faultByte1, faultByte2, byFreezeFrame, freezeFrame(0))
+        frameLength = DLLFunctions.ReadFreezeFrame(faultByte0, faultByte1, faultByte2, freezeFrameRecord, freezeFrame(0))
         If frameLength < 0 Then
             MsgBox("Unable to read ECU faults 2.")
             Exit Sub
@@ -352,34 +352,34 @@ Public Class frmDTCs
             ' locale.
             If RadioButton1.Checked Then
                 'Convert the values to English numeric values
-                numericValueFHostFirstMile = (hostSpeedFirstDec * 2.237)    'now MPH
-                TextBox3.Text = numericValueFHostFirstMile.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " MPH"
-                numericValueFHostLastMile = hostSpeedLastDec * 2.237 'now MPH
-                TextBox1.Text = numericValueFHostLastMile.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " MPH"
+                firstSpeedShown = (hostSpeedFirstDec * 2.237)    'now MPH
+                TextBox3.Text = firstSpeedShown.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " MPH"
+                lastSpeedShown = hostSpeedLastDec * 2.237 'now MPH
+                TextBox1.Text = lastSpeedShown.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " MPH"
 
-                numericValueFirstFM = (odometerFreezeFirst * 0.621371)
-                TextBox4.Text = numericValueFirstFM.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " Miles"
-                numericValueLastFM = (odometerFreezeLast * 0.621371)
-                TextBox2.Text = numericValueLastFM.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " Miles"
+                firstOdometerShown = (odometerFreezeFirst * 0.621371)
+                TextBox4.Text = firstOdometerShown.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " Miles"
+                lastOdometerShown = (odometerFreezeLast * 0.621371)
+                TextBox2.Text = lastOdometerShown.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " Miles"
 
                 TextBox6.Text = tempFirstF & " F"
                 TextBox5.Text = tempLastF & " F"
-                TextBox7.Text = iFirstOccurrence
-                TextBox8.Text = iLastOccurrence
+                TextBox7.Text = occurrenceCount
+                TextBox8.Text = ignitionCycles
             Else
-                numericValueFHostFirstMile = hostSpeedFirstDec * 3.6
-                TextBox3.Text = numericValueFHostFirstMile.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " KPH"
-                numericValueFHostLastMile = hostSpeedLastDec * 3.6
-                TextBox1.Text = numericValueFHostLastMile.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " KPH"
+                firstSpeedShown = hostSpeedFirstDec * 3.6
+                TextBox3.Text = firstSpeedShown.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " KPH"
+                lastSpeedShown = hostSpeedLastDec * 3.6
+                TextBox1.Text = lastSpeedShown.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " KPH"
 
-                numericValueFirstFM = odometerFreezeFirst
-                TextBox4.Text = numericValueFirstFM.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " Km"
-                numericValueLastFM = odometerFreezeLast
-                TextBox2.Text = numericValueLastFM.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " Km"
+                firstOdometerShown = odometerFreezeFirst
+                TextBox4.Text = firstOdometerShown.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " Km"
+                lastOdometerShown = odometerFreezeLast
+                TextBox2.Text = lastOdometerShown.ToString("N1", Globalization.CultureInfo.InvariantCulture) + " Km"
                 TextBox6.Text = tempFirstDec & " C"
                 TextBox5.Text = tempLastDec & " C"
-                TextBox7.Text = iFirstOccurrence
-                TextBox8.Text = iLastOccurrence
+                TextBox7.Text = occurrenceCount
+                TextBox8.Text = ignitionCycles
             End If
         Catch
             ' -- If we cannot read the correct DTC error response from the aryDTCErrors indexer
@@ -393,22 +393,22 @@ Public Class frmDTCs
     Private Sub ListDTCs_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListDTCs.DoubleClick
 
         Dim intTempStatus As Long
-        Dim intTempInteger As Long
-        Dim strTemp As String
+        Dim spnNumber As Long
+        Dim helpPagePath As String
 
         ' The help path is built from the SPN and FMI of the last selected row. Example: SPN 520
         ' with FMI 02 gives the file 00002000520.html.
-        intTempInteger = Val(strSPN)
+        spnNumber = Val(strSPN)
         ' -- String used to open help screen
-        strTemp = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\Solmeza MIRABEX\TOOLBOX\OnGuard\ToolboxHTML\" & Format(intTempStatus, "000") & strFMI & Format(intTempInteger, "000000") & ".html"
+        helpPagePath = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\Solmeza MIRABEX\TOOLBOX\OnGuard\ToolboxHTML\" & Format(intTempStatus, "000") & strFMI & Format(spnNumber, "000000") & ".html"
 
         ' -- If the file does not exist, we display an error message
-        If Not (System.IO.File.Exists(strTemp)) Then
+        If Not (System.IO.File.Exists(helpPagePath)) Then
             MsgBox("HTML file is not available.")
             Exit Sub
         End If
         ' -- Otherwise, open the HTML file
-        Process.Start(strTemp)
+        Process.Start(helpPagePath)
         ' The form is TopMost, so it is sent back to let the opened page show in front.
         Me.SendToBack()
     End Sub
@@ -449,13 +449,12 @@ errhandler:
 
     Private Sub btnClearFaults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearFaults.Click
 
-        Dim I As Integer
-        ' Track listbox selection index
-        I = -1
+        Dim returnCode As Integer
+        returnCode = -1
         ' Send the Clear Faults Message to the ECU
-        I = DLLFunctions.ClearDiagnosticInformation()
+        returnCode = DLLFunctions.ClearDiagnosticInformation()
         ' Any other return is reported as failure, and the list is left as it was.
-        If I = 84 Then
+        If returnCode = 84 Then
             MsgBox("DTCs have been cleared." & vbCr & vbCr & "DTC list will now refresh.")
             ' Calling the Load handler directly re-reads the ECU and rebuilds the list and both
             ' counts.

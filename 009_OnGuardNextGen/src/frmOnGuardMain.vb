@@ -56,9 +56,9 @@ Public Class frmOnGuardMain
         retVal = -1
         ' The session start is tried twice. A -4 on the second try leaves without showing the
         ' form. Any other failure hands over to MW_Radar.exe and closes this screen.
-        retVal = StartDiagSession(1)
+        retVal = StartDiagSession(nDiagSessionDefault)
         If retVal < 0 Then
-            retVal = StartDiagSession(1)
+            retVal = StartDiagSession(nDiagSessionDefault)
             If retVal = -4 Then
                 Exit Sub
             ElseIf retVal < 0 Then

@@ -5,10 +5,10 @@ Public Class frmRadarDisplayInfo
     End Sub
 
     Private Sub btnSWID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSWID.Click
-        Dim lngWriteDidResult As Integer
+        Dim requestResult As Integer
         Dim intLoop As Integer
         Dim outGetRequestIDs(2) As Byte
-        Dim gresultbytes(12) As Byte
+        Dim resultBytes(12) As Byte
         ' The main form's timer is held off while this request is sent and turned back on once it
         ' returns.
         frmOnGuardMain.Timer1.Enabled = False
@@ -17,15 +17,15 @@ Public Class frmRadarDisplayInfo
         outGetRequestIDs(2) = &H0
         ' UBound gives the highest index, not the count: 2 for this three-byte request and 12 for
         ' the 13-byte reply buffer.
-        lngWriteDidResult = SendDMRequest(UBound(outGetRequestIDs), outGetRequestIDs(0), gresultbytes(0), UBound(gresultbytes))
+        requestResult = SendDMRequest(UBound(outGetRequestIDs), outGetRequestIDs(0), resultBytes(0), UBound(resultBytes))
         frmOnGuardMain.Timer1.Enabled = True
-        If lngWriteDidResult < 0 Then
+        If requestResult < 0 Then
             MsgBox("Error sending request")
         Else
             ' Hex does not pad, so a zero byte shows as "0". Text is appended, so output from
             ' repeated clicks builds up until Clear is pressed.
-            For intLoop = 0 To UBound(gresultbytes)
-                txtData.Text = txtData.Text & " " & Hex(gresultbytes(intLoop))
+            For intLoop = 0 To UBound(resultBytes)
+                txtData.Text = txtData.Text & " " & Hex(resultBytes(intLoop))
             Next
         End If
     End Sub
@@ -35,22 +35,22 @@ Public Class frmRadarDisplayInfo
     End Sub
 
     Private Sub btnCompID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCompID.Click
-        Dim lngWriteDidResult As Integer
+        Dim requestResult As Integer
         Dim intLoop As Integer
         Dim outGetRequestIDs(2) As Byte
         ' This reply buffer holds 23 bytes, so UBound passes 22.
-        Dim gresultbytes(22) As Byte
+        Dim resultBytes(22) As Byte
         frmOnGuardMain.Timer1.Enabled = False
         outGetRequestIDs(0) = &HEB
         outGetRequestIDs(1) = &HFE
         outGetRequestIDs(2) = &H0
-        lngWriteDidResult = SendDMRequest(UBound(outGetRequestIDs), outGetRequestIDs(0), gresultbytes(0), UBound(gresultbytes))
+        requestResult = SendDMRequest(UBound(outGetRequestIDs), outGetRequestIDs(0), resultBytes(0), UBound(resultBytes))
         frmOnGuardMain.Timer1.Enabled = True
-        If lngWriteDidResult < 0 Then
+        If requestResult < 0 Then
             MsgBox("Error sending request")
         Else
-            For intLoop = 0 To UBound(gresultbytes)
-                txtData.Text = txtData.Text & " " & Hex(gresultbytes(intLoop))
+            For intLoop = 0 To UBound(resultBytes)
+                txtData.Text = txtData.Text & " " & Hex(resultBytes(intLoop))
             Next
         End If
     End Sub

@@ -18,7 +18,7 @@ Public Class frmSaveParameters
     Private Sub SaveParams(ByVal FileSaveDialog As CommonDialog)
         Dim lngResult As Long
         Dim aryGetDataArray() As Byte
-        Dim Status() As String
+        Dim hexBytes() As String
         Dim lngLoop As Integer
         Dim lngParam As Integer
 
@@ -37,15 +37,15 @@ Public Class frmSaveParameters
         lngResult = -1
 
         'Gain EOL Security Access
-        lngResult = GainSecurityAccess(96)
+        lngResult = GainSecurityAccess(nDiagSessionWABCOEOL)
         ' A failed access attempt is reported but does not stop the save.
         If lngResult < 0 Then
             MsgBox("Unable to gain EOL security access to ECU.")
         End If
 
-        Dim strFileName As StreamWriter
+        Dim parWriter As StreamWriter
         ' The file is created here, so every exit path below must close it.
-        strFileName = New StreamWriter(SaveFileDialog1.FileName)
+        parWriter = New StreamWriter(SaveFileDialog1.FileName)
 
         lblTitle.Text = "Saving parameters to file..."
         lblTitle.ForeColor = Color.Blue
@@ -66,13 +66,13 @@ Public Class frmSaveParameters
 
         If lngResult <> 0 Then
             MsgBox("Error loading the DataID list.")
-            strFileName.Close()
+            parWriter.Close()
             Exit Sub
         End If
 
-        strFileName.WriteLine(";Solmeza MIRABEX OnGuard Parameters for Unit: " & gstrSerialNumber)
-        strFileName.WriteLine(";Save Date:   " & Now)
-        strFileName.WriteLine()
+        parWriter.WriteLine(";Solmeza MIRABEX OnGuard Parameters for Unit: " & gstrSerialNumber)
+        parWriter.WriteLine(";Save Date:   " & Now)
+        parWriter.WriteLine()
 
 
         ' Maximum is the last index, so the bar fills on the final entry. With 50 entries, Maximum
@@ -91,25 +91,25 @@ Public Class frmSaveParameters
                     ' The file is closed with the header and every parameter read so far, so a
                     ' partial file remains.
                     MsgBox("Unable to read data from ECU. i = " & lngParam & " - " & Hex(DataID(lngParam).HOB) & " - " & Hex(DataID(lngParam).LOB))
-                    strFileName.Close()
+                    parWriter.Close()
                     Exit Sub
                 Else
                     Call TwoDigitHex(HexVal1, Hex(DataID(lngParam).HOB))
                     Call TwoDigitHex(HexVal2, Hex(DataID(lngParam).LOB))
                     ' Each parameter is a new line: its HOB and LOB, then its data bytes, each
                     ' followed by a space.
-                    strFileName.WriteLine()
-                    strFileName.Write(HexVal1 & HexVal2 & " ")
-                    ReDim Status(UBound(aryGetDataArray))
+                    parWriter.WriteLine()
+                    parWriter.Write(HexVal1 & HexVal2 & " ")
+                    ReDim hexBytes(UBound(aryGetDataArray))
                     For lngLoop = 0 To UBound(aryGetDataArray)
-                        Call TwoDigitHex(Status(lngLoop), Hex(aryGetDataArray(lngLoop)))
-                        strFileName.Write(Status(lngLoop) & " ")
+                        Call TwoDigitHex(hexBytes(lngLoop), Hex(aryGetDataArray(lngLoop)))
+                        parWriter.Write(hexBytes(lngLoop) & " ")
                     Next
                 End If
             End If
         Next lngParam
 
-        strFileName.Close()
+        parWriter.Close()
 
         lblTitle.Text = "Parameters have been saved to file:  " & SaveFileDialog1.FileName
         btnOK.Visible = True

@@ -300,7 +300,7 @@ Module modLoadExplainedErrors
         aryExplainedErrors(209) = "CAN Out of Range for signal ETC2_TRANS_CURRENT_GEAR"
 
         '210
-        ' issue #306 : This DTC should not be disabled!
+        ' This DTC should not be disabled!
 
         aryExplainedErrors(210) = "CAN 0 Bus off"
         '211
@@ -561,7 +561,6 @@ Module modLoadExplainedErrors
         '0.0.6 15.02.2005
         aryExplainedErrors(373) = "The Hw-Sw compatibility check failed: The Sw is not designed to run on that Hw version. Hw subcompat Ids min and max are defined in The application Sw infoblock"
 
-        'Issue#133 CR for Rel22 
         aryExplainedErrors(374) = "Blockage detected"
 
         'new error table
@@ -576,7 +575,7 @@ Module modLoadExplainedErrors
         aryExplainedErrors(380) = "Motor Elevation: plate is blocked or not available"
         aryExplainedErrors(381) = "Motor Elevation: Fault while setting back the original plate position occurred."
 
-        ' Low Level Shutoff LLS - Issue 373
+        ' Low Level Shutoff LLS
         aryExplainedErrors(382) = "LLS short to ground"
 
         aryExplainedErrors(383) = "CAN Timeout for CVW from Brake system"
@@ -608,10 +607,10 @@ Module modLoadExplainedErrors
 
         aryExplainedErrors(398) = "CAN Time Out VDHR"
 
-        ' Issue 232 throw error with MV 24
+        ' throw error with MV 24
         aryExplainedErrors(399) = "CAN Bus disconnect. No Messages visible on the CAN Bus."
 
-        ' Issue 232 throw error with MV 25
+        ' throw error with MV 25
         aryExplainedErrors(400) = "CAN Bus disconnect. No Messages visible on the CAN Bus."
 
         aryExplainedErrors(401) = "Extended Plausibility check for Signal Brake Pedal position"
@@ -622,10 +621,9 @@ Module modLoadExplainedErrors
         aryExplainedErrors(406) = "Extended Plausibility check for Signal Brake System accepts AEBS XBR"
         aryExplainedErrors(407) = "Extended Plausibility check for AEBS Event Count"
 
-        'Issue 297
         aryExplainedErrors(408) = "Sensor is not Aligned."
 
-        'Issue 306 : This DTC should not be disabled! Though the error text IDSNOT is also similar
+        'This DTC should not be disabled! Though the error text IDSNOT is also similar
         '            but it DTC number is different. This is already null. This has been done to
         '            improve the efficiency.
         aryExplainedErrors(409) = "Signal outrange error at normal supply voltage"
@@ -652,17 +650,17 @@ Module modLoadExplainedErrors
 
         aryExplainedErrors(422) = "functional safety monitor: AEBS asks for invalid XBR priority"
 
-        'Issue - 190111 Additional event
+        'Additional event
         aryExplainedErrors(423) = "functional safety monitor: AEBS asks for invalid XBR deceleration"
         aryExplainedErrors(424) = "functional safety monitor: ACC duty cycle of XBR usage is too high"
         aryExplainedErrors(425) = "functional safety monitor: AEBS asks for invalid XBR deceleration"
         aryExplainedErrors(426) = "functional safety monitor: AEBS asks for invalid control mode in its TSC1 message to the engine"
         aryExplainedErrors(427) = "functional safety monitor: AEBS asks for invalid values in its TC1 message to the gearbox"
 
-        ' Issue 8400 - Error condition for yaw rate
+        ' Error condition for yaw rate
         aryExplainedErrors(428) = "Measured yaw rate is not matching calculated one"
 
-        ' SCR 1119 Split from: R47015-546-r22 MK5 Sim Platform Tool (R47015-549)
+        ' Split from: R47015-546-r22 MK5 Sim Platform Tool (R47015-549)
         ' New DTC for FOO exception tests 
         aryExplainedErrors(429) = "Friend FOO Check Failed"
 
@@ -672,15 +670,15 @@ Module modLoadExplainedErrors
         aryExplainedErrors(431) = "Flash parameter section is invalid"
         aryExplainedErrors(432) = "Wrong version of flash parameter section: does not match application"
 
-        'SCR 1551 Review OnGuard DTCs
+        'Review OnGuard DTCs
         aryExplainedErrors(433) = "Installation parameters are not set correctly"
-        'SCR 1551 Review OnGuard DTCs
+        'Review OnGuard DTCs
         aryExplainedErrors(434) = "Installation parameters are not set correctly"
 
-        'SCR 1871 : Flexible Parameter OnGuard Installation
+        'Flexible Parameter OnGuard Installation
         aryExplainedErrors(435) = "Flash parameters implausible/incorrect"
 
-        ' SCR 882 28/11/2014 : configurable errortext for the brake pedal function does not accepted
+        ' configurable errortext for the brake pedal function does not accepted
         aryExplainedErrors(436) = "Brake pedal function not approved"
 
         'ACE Bootloader Error handling. Get error from appl and set DTC
@@ -691,14 +689,14 @@ Module modLoadExplainedErrors
         ' comparison will not match the two.
         aryExplainedErrors(438) = "Bootloader : invalid Bootloader and application interface"
 
-        ' Issue #1309 - Interface implementation for HRW signals 
+        ' Interface implementation for HRW signals 
         aryExplainedErrors(439) = "CAN Time Out HRW"
         aryExplainedErrors(440) = "CAN Out of Range for signal WBCCAN_OR_HRW_SPD_FRNTAXLE_LW"
         aryExplainedErrors(441) = "CAN Out of Range for signal WBCCAN_OR_HRW_SPD_FRNTAXLE_RW"
         aryExplainedErrors(442) = "CAN Out of Range for signal WBCCAN_OR_HRW_SPD_REARAXLE_LW"
-        aryExplainedErrors(443) = "CAN Out of Range for signal WBCCAN_OR_HRW_SPD_REARAXLE_RW" 'ISSUE#1466
+        aryExplainedErrors(443) = "CAN Out of Range for signal WBCCAN_OR_HRW_SPD_REARAXLE_RW"
 
-        ' Issue #1615 - Trailer ABS Warning
+        ' Trailer ABS Warning
         aryExplainedErrors(444) = "CAN Out of Range for Signal EBC1_TRAILER_ABS_WARNING_SIGNAL"
 
         ' This is the same text as position 28. The text alone does not say which of the two EBC1
@@ -714,14 +712,13 @@ Module modLoadExplainedErrors
         'Common error for CAN config
         aryExplainedErrors(451) = "CAN configuration is missing or invalid."
 
-        'ISSUE#1481
         aryExplainedErrors(452) = "CRC check of external RAM failed"
         aryExplainedErrors(453) = "Pickup parameters not set default is used"
 
-        ' Brake system XBR ACL Issue #1832
+        ' Brake system XBR ACL
         aryExplainedErrors(454) = "Brake system XBR Acceleration Limit (for medium priority XBRs)  is not configured correctly"
 
-        ' Brake system Trailer ABS Issue #1873
+        ' Brake system Trailer ABS
         aryExplainedErrors(455) = "Brake system signals Trailer ABS Warning"
 
         ' ACE Frozen Values: implementation of frozen signal values
@@ -756,29 +753,22 @@ Module modLoadExplainedErrors
         aryExplainedErrors(385 + 84) = "Extended Plausibility check for ACC minimum speed"
         aryExplainedErrors(386 + 84) = "AEBS was disabled manually"
 
-        'SCR 14793
         aryExplainedErrors(387 + 84) = "implausible data content "
         ' Positions 471 (387 + 84) and 474 (390 + 84) end with a space that 472 and 473 lack. An
         ' exact string comparison treats them as different even though they read the same.
         aryExplainedErrors(388 + 84) = "implausible data content"
-        aryExplainedErrors(389 + 84) = "implausible data content" 'SCR 14816
+        aryExplainedErrors(389 + 84) = "implausible data content"
         aryExplainedErrors(390 + 84) = "implausible data content "
 
-        'SCR 14810
         aryExplainedErrors(391 + 84) = "Configured Source address Out of Range"
 
-        'SCR#16131
         aryExplainedErrors(392 + 84) = "Extended Plausibility check for ACC maximum speed"
 
-        'SCR 13387/13370
         aryExplainedErrors(393 + 84) = "internal fault"
-        'SCR 14841
         aryExplainedErrors(394 + 84) = "Extended Plausibility check for Brake Pedal permanently depressed position"
 
-        'SCR 13391, 13398, 13407
         aryExplainedErrors(395 + 84) = "internal fault"
 
-        'SCR 13387/13370
         aryExplainedErrors(396 + 84) = "internal fault"
         ' Every position from 477 (393 + 84) through 508 holds "internal fault", except 478 (394 +
         ' 84), which holds the brake pedal text. Within that run the text gives no way to tell one
@@ -786,26 +776,22 @@ Module modLoadExplainedErrors
         aryExplainedErrors(397 + 84) = "internal fault"
         aryExplainedErrors(398 + 84) = "internal fault"
 
-        'SCR 13370
         aryExplainedErrors(399 + 84) = "internal fault"
         aryExplainedErrors(400 + 84) = "internal fault"
         aryExplainedErrors(401 + 84) = "internal fault"
         aryExplainedErrors(402 + 84) = "internal fault"
 
-        'SCR 13387
         aryExplainedErrors(403 + 84) = "internal fault"
         aryExplainedErrors(404 + 84) = "internal fault"
         aryExplainedErrors(405 + 84) = "internal fault"
         aryExplainedErrors(406 + 84) = "internal fault"
 
-        'SCR 13387
         aryExplainedErrors(407 + 84) = "internal fault"
         aryExplainedErrors(408 + 84) = "internal fault"
         aryExplainedErrors(409 + 84) = "internal fault"
         aryExplainedErrors(410 + 84) = "internal fault"
         aryExplainedErrors(411 + 84) = "internal fault"
 
-        'SCR13370
         aryExplainedErrors(412 + 84) = "internal fault"
         aryExplainedErrors(413 + 84) = "internal fault"
         aryExplainedErrors(414 + 84) = "internal fault"
