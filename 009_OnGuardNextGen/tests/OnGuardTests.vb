@@ -4,7 +4,7 @@ Imports OnGuardNextGen
 
 Public Class OnGuardTests
     Private Const VendorKey As String = "HKEY_CURRENT_USER\Software\Solmeza MIRABEX\Solmeza MIRABEX PC Diagnostics"
-    Private Const T As String = vbTab & vbTab
+    Private Const TwoTabs As String = vbTab & vbTab
     Private Shared ReadOnly Units As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/units"))
 
     ''' <summary>Shows the main screen on a radar unit of stubs/units and runs body with it on the UI thread.</summary>
@@ -63,7 +63,7 @@ Public Class OnGuardTests
         "55.9 MPH|310,518.4 Miles|68 F|60.4 MPH|310,839.6 Miles|86 F|5|18",
         "90.0 KPH|499,731.1 Km|20 C|97.2 KPH|500,248.0 Km|30 C|5|18"}
 
-    ' 009.1, and ClearMainFormInfo: a second load shows the appended texts once.
+    ' ClearMainFormInfo: a second load shows the appended texts once.
     <Fact>
     Public Sub MainScreenFillsFromTheRadarOnEveryLoad()
         For pass As Integer = 1 To 2
@@ -80,7 +80,7 @@ Public Class OnGuardTests
         Next
     End Sub
 
-    ' 009.1: release 6 reads its 26-byte record and its own freeze-frame layout; an unknown release
+    ' release 6 reads its 26-byte record and its own freeze-frame layout; an unknown release
     ' gets its message and the screen closes.
     <Fact>
     Public Sub OtherReleasesUseTheirLayoutsAndAnUnknownOneIsRefused()
@@ -105,7 +105,7 @@ Public Class OnGuardTests
         Assert.Equal({"TOOLBOX 12.0 does not support the OnGuard radar software installed on this truck.  Please obtain latest TOOLBOX software or Contact Solmeza ValsaNor at 555-010-0100 (555-010-0100) for further assistance."}, ui.Messages)
     End Sub
 
-    ' 009.2: the keep-alive reports a lost link once; Close disconnects; no stored adapter is reported.
+    ' the keep-alive reports a lost link once; Close disconnects; no stored adapter is reported.
     <Fact>
     Public Sub KeepAliveReportsALostLinkAndCloseDisconnects()
         Dim ui As New UiRunner
@@ -125,7 +125,6 @@ Public Class OnGuardTests
         Assert.Equal({"Ensure that correct adapter is selected in Adapter Selection."}, ui.Messages)
     End Sub
 
-    ' 009.3
     <Fact>
     Public Sub DtcScreenListsShowsFreezeFramesOpensHelpWritesTheReportAndClears()
         Dim report As String = TempFile(".txt")
@@ -153,8 +152,8 @@ Public Class OnGuardTests
                          Assert.Empty(d.ListDTCs.Items)
                      End Sub)
         File.Delete(html)
-        Assert.Equal({"3606" & T & "Active" & T & "1590" & T & "09" & T & "CAN Time Out ACC1",
-                      "9F13" & T & "Stored" & T & "5023" & T & "19" & T & "CAN Out of Range for signal ACC2_ACTV_DEMAND"}, rows)
+        Assert.Equal({"3606" & TwoTabs & "Active" & TwoTabs & "1590" & TwoTabs & "09" & TwoTabs & "CAN Time Out ACC1",
+                      "9F13" & TwoTabs & "Stored" & TwoTabs & "5023" & TwoTabs & "19" & TwoTabs & "CAN Out of Range for signal ACC2_ACTV_DEMAND"}, rows)
         Assert.Equal("1/1", counts)
         Assert.Equal(Release7Frames, frames)
         Assert.True(helpOpened)
@@ -166,7 +165,7 @@ Public Class OnGuardTests
         Assert.Equal({"DTCs have been cleared." & vbCr & vbCr & "DTC list will now refresh.", "No faults detected."}, ui.Messages)
     End Sub
 
-    ' 009.4 and the deviation rule: signed, 0.01 degree a bit.
+    ' the deviation rule: signed, 0.01 degree a bit.
     <Fact>
     Public Sub MisalignmentAnglesShowsBothSignedDeviations()
         Dim ui As New UiRunner
@@ -179,7 +178,6 @@ Public Class OnGuardTests
         Assert.Equal("1.50º -1.00º", angles)
     End Sub
 
-    ' 009.5
     <Fact>
     Public Sub ParameterDecoderShowsTheIdentifiersOfAParFile()
         Dim par As String = TempFile(".par")
@@ -197,7 +195,6 @@ Public Class OnGuardTests
         Assert.Equal({"F194|SW Part Number|2460677002|24 60 67 70 02 00 07", "FD0E|Driveline Retarder|Not Installed|00", "FD2B|Azimuth Antenna Deviation|-1.00º|FF 9C"}, rows)
     End Sub
 
-    ' 009.6
     <Fact>
     Public Sub SaveParametersWritesTheRadarIdentifiersToAParFile()
         Dim par As String = TempFile(".par")
@@ -217,7 +214,7 @@ Public Class OnGuardTests
                      lines.Where(Function(l) l <> "" And Not l.StartsWith(";")).Select(Function(l) If(l.StartsWith("F195") Or l.StartsWith("F1A0"), l.Substring(0, 4), l)))
     End Sub
 
-    ' 009.7: the routine runs to its result, and the radar is aligned after it.
+    ' the routine runs to its result, and the radar is aligned after it.
     <Fact>
     Public Sub ServiceAlignmentRunsToItsResult()
         Dim progress As New List(Of Integer)
@@ -244,7 +241,6 @@ Public Class OnGuardTests
         Assert.Equal("0.00º 0.00º", angles)
     End Sub
 
-    ' 009.8
     <Fact>
     Public Sub RadarDisplayInfoShowsSoftwareAndComponentIdReplies()
         Dim ui As New UiRunner
@@ -261,7 +257,6 @@ Public Class OnGuardTests
         Assert.Equal({" 1 4F 47 4E 47 20 52 37 2E 30 2E 32 0", " 53 4D 56 4E 2A 4F 6E 47 75 61 72 64 4E 47 2A 31 32 33 34 35 36 37 0"}, shown)
     End Sub
 
-    ' 009.9
     <Fact>
     Public Sub HelpItemsOpenTheManualContactAndAbout()
         Dim manual As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "/Solmeza MIRABEX/TOOLBOX/OnGuard/ToolboxHTML/Documents/mm1306.pdf"
