@@ -12,7 +12,7 @@ Public Class frmABS
 
         Dim SteerCircumference As Byte
         Dim TractorRearCircumference As Byte
-        Dim DeviceAddress As Long
+        Dim readResult As Long
 
         Dim DataByte(2) As Byte
         Dim bComErrorCount As Integer
@@ -20,14 +20,14 @@ Public Class frmABS
         LabelHdr.BackColor = System.Drawing.Color.FromArgb(0, 107, 182)
         LabelHdr2.BackColor = System.Drawing.Color.FromArgb(0, 107, 182)
 
-        DeviceAddress = -1
+        readResult = -1
 
-        DeviceAddress = DLLFunctions.ReadDataByID(3, DataByte(0), 9, 0)
+        readResult = DLLFunctions.ReadDataByID(3, DataByte(0), 9, 0)
 
-        If (DeviceAddress < 0) Then
+        If (readResult < 0) Then
             bComErrorCount = bComErrorCount + 1
 
-            DeviceAddress = DLLFunctions.ReadDataByID(2, DataByte(0), 9, 0)
+            readResult = DLLFunctions.ReadDataByID(2, DataByte(0), 9, 0)
 
             If bComErrorCount > 3 Then
                 MsgBox("Possible loss of communications.  Please check connection.")

@@ -29,7 +29,7 @@ Public Class frmATC
     Private Function DisplayATCStatus()
 
 
-        Dim ATCSwitchState As Integer
+        Dim ccvsResult As Integer
 
 
         ' Any error ends the refresh quietly, and boxes not yet updated keep their previous text.
@@ -37,7 +37,7 @@ Public Class frmATC
         On Error GoTo ErrorHandler
 
         'call CCVS to get ABSSwitch and ABSLamp status
-        ATCSwitchState = ReadCCVS()
+        ccvsResult = ReadCCVS()
 
         'Get ATC Switch State
         If ATCSwitch = 1 Then

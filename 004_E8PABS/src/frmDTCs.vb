@@ -19,7 +19,7 @@ Private Sub frmDTCs_Load(ByVal sender As System.Object, ByVal e As System.EventA
     Dim Active As Integer
     Dim Stored As Integer
     Dim bytReply() As Byte
-    Dim Illegal As Integer
+    Dim statusNibble As Integer
     Dim Found As Boolean
     Dim y As Integer
     Dim DTCNameError As String
@@ -103,8 +103,8 @@ Private Sub frmDTCs_Load(ByVal sender As System.Object, ByVal e As System.EventA
         Status = Mid(lstStatus(Index), 2, 1)
         ' An odd low hex digit of the status byte marks the fault Active; an even one marks it
         ' Stored.
-        Illegal = Val("&H" & Status)
-        If (Illegal And 1) = 0 Then
+        statusNibble = Val("&H" & Status)
+        If (statusNibble And 1) = 0 Then
             lstStatusWord(Index) = "Stored"
             Stored = Stored + 1
         Else
@@ -238,7 +238,7 @@ Private Sub SaveDTCs(ByVal FileSaveDialog As CommonDialog)
     Dim sw As System.IO.StreamWriter
     Dim X As Integer
     Dim Cnt As Integer
-    Dim Length As Integer
+    Dim tabPos As Integer
     Dim StatusI As String
     Dim SPN As String
     Dim s As String
@@ -301,16 +301,16 @@ Private Sub SaveDTCs(ByVal FileSaveDialog As CommonDialog)
         X = InStr(s, vbTab + vbTab)
         StatusI = Mid$(s, 1, X - 1)
 
-        Length = InStr(X + 2, s, vbTab + vbTab)
-        SPN = Mid$(s, X + 2, Length - X - 2)
+        tabPos = InStr(X + 2, s, vbTab + vbTab)
+        SPN = Mid$(s, X + 2, tabPos - X - 2)
 
-        X = InStr(Length + 2, s, vbTab)
-        sysFMI = Mid$(s, Length + 2, X - Length - 1)
+        X = InStr(tabPos + 2, s, vbTab)
+        sysFMI = Mid$(s, tabPos + 2, X - tabPos - 1)
 
-        Length = InStr(X + 1, s, vbTab)
-        sysOccurance = Mid$(s, X + 1, Length - X - 1)
+        tabPos = InStr(X + 1, s, vbTab)
+        sysOccurance = Mid$(s, X + 1, tabPos - X - 1)
 
-        sysError = Mid$(s, Length + 1)
+        sysError = Mid$(s, tabPos + 1)
 
         sw.WriteLine(StatusI & vbTab & SPN & vbTab & sysFMI & sysOccurance & vbTab & sysError & ":" & vbTab & lblNameofFailure.Text)
 

@@ -15,9 +15,9 @@ Public Class frmE8Main
         Dim Vendor As String
         Dim bytData() As Byte
         Dim accessBytes(14) As Byte
-        Dim NumBytes3 As Integer
+        Dim featureListLen As Integer
         Dim WarningLampData() As Byte
-        Dim glVendor As String
+        Dim featureList As String
         Dim J1587Speed, KeyStatus As Integer
 
 
@@ -86,7 +86,7 @@ Public Class frmE8Main
                         gVoltageType = 24
                     End If
 
-                    RetVal = GainSecurityAccess(&H40)
+                    RetVal = GainSecurityAccess(nDiagSessionCustEOL)
                     If RetVal < 0 Then
                     End If
                     RetVal = ReadDataByID(5, accessBytes(1), &HF1, &H8A)
@@ -194,7 +194,7 @@ Public Class frmE8Main
                             End If
                             bytData = New Byte(3) {}
 
-                            glVendor = ""
+                            featureList = ""
                             ' *************Check for ATC
                             RetVal = ReadDataByID(1, bytData(0), 7, 54)
                             If RetVal < 0 Then
@@ -203,7 +203,7 @@ Public Class frmE8Main
                                 ' ATC is listed when bit 0 is clear. ESC, HSA, XBR and EAP below
                                 ' are listed when their bit is set.
                                 If (bytData(0) And 1) = 0 Then
-                                    glVendor = glVendor & "ATC, "
+                                    featureList = featureList & "ATC, "
                                 End If
 
                                 ' *************Check for ESC
@@ -212,13 +212,13 @@ Public Class frmE8Main
                                     MsgBox("Unable to read ESC enabled.")
                                 Else
                                     If (bytData(0) And 1) = 1 Then
-                                        glVendor = glVendor + ("ESC, ")
+                                        featureList = featureList + ("ESC, ")
                                     End If
 
                                     ' HSA comes from the second byte of the same two-byte read as
                                     ' ESC.
                                     If (bytData(1) And 1) = 1 Then
-                                        glVendor = glVendor + ("HSA, ")
+                                        featureList = featureList + ("HSA, ")
                                     End If
 
                                     ' ************Check for XBR
@@ -227,7 +227,7 @@ Public Class frmE8Main
                                         MsgBox("Unable to read XBR enabled.")
                                     Else
                                         If (bytData(0) And 1) = 1 Then
-                                            glVendor = glVendor + ("XBR, ")
+                                            featureList = featureList + ("XBR, ")
                                         End If
                                         ' ************Check for EAP
                                         RetVal = ReadDataByID(2, bytData(0), 8, 126)
@@ -235,20 +235,20 @@ Public Class frmE8Main
                                             MsgBox("Unable to read EAP enabled.")
                                         Else
                                             If (bytData(0) And 1) = 1 Then
-                                                glVendor = glVendor + ("EAP, ")
+                                                featureList = featureList + ("EAP, ")
                                                 ' The EAP screen stays disabled, as set in the
                                                 ' designer, unless this bit is set.
                                                 EAPToolStripMenuItem.Enabled = True
                                             End If
 
-                                            NumBytes3 = Len(glVendor)
+                                            featureListLen = Len(featureList)
 
                                             ' The shortest entry, "ATC, ", is 5 characters, so
                                             ' this runs only when at least one feature was found.
                                             ' Mid drops the trailing ", ". With no features,
                                             ' txtFeatures keeps its text.
-                                            If NumBytes3 > 3 Then
-                                                txtFeatures.Text = Mid(glVendor, 1, NumBytes3 - 2)
+                                            If featureListLen > 3 Then
+                                                txtFeatures.Text = Mid(featureList, 1, featureListLen - 2)
 
                                             End If
 

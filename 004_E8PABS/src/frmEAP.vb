@@ -97,16 +97,16 @@ Public Class frmEAP
         '
         '  Description: This procedure is used to activate Clear EAP Accumulators
         '==============================================================================
-        Dim RespData(15) As Byte
+        Dim RequestData(15) As Byte
         Dim DataLength As Integer
         Dim ResultData(15) As Byte
 
-        RespData(0) = &H1
-        RespData(1) = &H0
-        RespData(2) = &H7
+        RequestData(0) = &H1
+        RequestData(1) = &H0
+        RequestData(2) = &H7
         DataLength = -1
 
-        DataLength = RoutineControl(&H3, RespData(0), ResultData(0))
+        DataLength = RoutineControl(&H3, RequestData(0), ResultData(0))
 
         If DataLength < 0 Then
             MsgBox("Unable to clear EAP accumulators.")

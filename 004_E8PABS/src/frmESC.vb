@@ -33,7 +33,7 @@ Public Class frmESC
 
     End Sub
 
-    Private Sub frmHABSBleed_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmESC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         LabelHdr.BackColor = Color.FromArgb(0, 107, 182)
         LabelHdr2.BackColor = Color.FromArgb(0, 107, 182)
@@ -45,61 +45,61 @@ Public Class frmESC
         '       Do RSC first.
         '***************************************************************************
         Dim RetVal As Integer
-        Dim OutputData(3) As Byte
+        Dim RSCCounters(3) As Byte
 
         RetVal = -1
         ' The four bytes returned are two counters, each with the low byte first.
-        RetVal = ReadDataByID(4, OutputData(0), 241, 2)
+        RetVal = ReadDataByID(4, RSCCounters(0), 241, 2)
         If RetVal < 0 Then
             MsgBox("Unable to read RSC counters.")
             Exit Sub
         End If
         'Display data on the screen.
-        If OutputData(0) = &HFF And OutputData(1) = &HFF Then
+        If RSCCounters(0) = &HFF And RSCCounters(1) = &HFF Then
             ' A counter whose two bytes are both FF is shown as 0 rather than 65535.
-            OutputData(0) = 0
-            OutputData(1) = 0
+            RSCCounters(0) = 0
+            RSCCounters(1) = 0
         End If
-        If OutputData(2) = &HFF And OutputData(3) = &HFF Then
-            OutputData(2) = 0
-            OutputData(3) = 0
+        If RSCCounters(2) = &HFF And RSCCounters(3) = &HFF Then
+            RSCCounters(2) = 0
+            RSCCounters(3) = 0
         End If
 
         ' Bytes 10, 02 give 2 * 256 + 16 = 528.
-        lblRSCEngineEvents.Text = OutputData(1) * 256 + OutputData(0)
-        lblRSCBrakeEvents.Text = OutputData(3) * 256 + OutputData(2)
+        lblRSCEngineEvents.Text = RSCCounters(1) * 256 + RSCCounters(0)
+        lblRSCBrakeEvents.Text = RSCCounters(3) * 256 + RSCCounters(2)
         '****************************************************************************
         '       Get ESC Fault counters.
         '****************************************************************************
-        Dim InputData(3) As Byte
+        Dim ESCCounters(3) As Byte
         RetVal = -1
-        RetVal = ReadDataByID(4, InputData(0), 241, 3)
+        RetVal = ReadDataByID(4, ESCCounters(0), 241, 3)
         If RetVal < 0 Then
             MsgBox("Unable to read ESC counters.")
             Exit Sub
         End If
         'Display data on the screen.
-        If InputData(0) = &HFF And InputData(1) = &HFF Then
-            InputData(0) = 0
-            InputData(1) = 0
+        If ESCCounters(0) = &HFF And ESCCounters(1) = &HFF Then
+            ESCCounters(0) = 0
+            ESCCounters(1) = 0
         End If
-        If InputData(2) = &HFF And InputData(3) = &HFF Then
-            InputData(2) = 0
-            InputData(3) = 0
+        If ESCCounters(2) = &HFF And ESCCounters(3) = &HFF Then
+            ESCCounters(2) = 0
+            ESCCounters(3) = 0
         End If
 
-        lblESCEngineEvents.Text = InputData(1) * 256 + InputData(0)
-        lblESCBrakeEvents.Text = InputData(3) * 256 + InputData(2)
+        lblESCEngineEvents.Text = ESCCounters(1) * 256 + ESCCounters(0)
+        lblESCBrakeEvents.Text = ESCCounters(3) * 256 + ESCCounters(2)
 
 
         '****************************************************************************
         '       Get current steering ratios.
         '****************************************************************************
         Dim RatioData(3) As Byte
-        Dim OutputData1(3) As Byte
+        Dim LeftRatioData(3) As Byte
         RetVal = -1
         RetVal = ReadDataByID(2, RatioData(0), 208, 87)
-        RetVal = ReadDataByID(2, OutputData1(0), 208, 88)
+        RetVal = ReadDataByID(2, LeftRatioData(0), 208, 88)
         If RetVal < 0 Then
             MsgBox("Unable to read steering ratios.")
             Exit Sub
@@ -108,8 +108,8 @@ Public Class frmESC
         ' shows as 17.
         lbl0Right.Text = RatioData(0) * 0.2
         lbl720Right.Text = RatioData(1) * 0.2
-        lbl0Left.Text = OutputData1(0) * 0.2
-        lbl720Left.Text = OutputData1(1) * 0.2
+        lbl0Left.Text = LeftRatioData(0) * 0.2
+        lbl720Left.Text = LeftRatioData(1) * 0.2
 
         '****************************************************************************
         '       Get ESC EOL Status.
@@ -129,10 +129,10 @@ Public Class frmESC
         '       Get the ESC measurement data.
         '****************************************************************************
         Dim MeasureData(3) As Byte
-        Dim OutputData2(3) As Byte
+        Dim LateralAccelData(3) As Byte
         RetVal = -1
         RetVal = ReadDataByID(2, MeasureData(0), 208, 81)
-        RetVal = ReadDataByID(2, OutputData2(0), 208, 82)
+        RetVal = ReadDataByID(2, LateralAccelData(0), 208, 82)
         If RetVal < 0 Then
             MsgBox("Unable to read ESC measurement data.")
             Exit Sub
@@ -144,12 +144,12 @@ Public Class frmESC
         Else
             lblSteeringAngle.Text = Format(((MeasureData(1) * 256) + MeasureData(0)) * 0.1, "#0.0")
         End If
-        If OutputData2(1) And &H80 Then
+        If LateralAccelData(1) And &H80 Then
             ' Same signed decoding as the steering angle, scaled by 0.00599. A raw value of 500
             ' shows as 3.0.
-            lblLateralAccel.Text = Format(((OutputData2(1) * 256) + OutputData2(0) - 65536) * 0.00599, "#0.0")
+            lblLateralAccel.Text = Format(((LateralAccelData(1) * 256) + LateralAccelData(0) - 65536) * 0.00599, "#0.0")
         Else
-            lblLateralAccel.Text = Format(((OutputData2(1) * 256) + OutputData2(0)) * 0.00599, "#0.0")
+            lblLateralAccel.Text = Format(((LateralAccelData(1) * 256) + LateralAccelData(0)) * 0.00599, "#0.0")
         End If
 
 
@@ -171,7 +171,7 @@ Public Class frmESC
         Dim CalculatedPresssure As Double
         ' For each switch flag below, 1 shows ON in yellow, 0 shows OFF, and any other value shows
         ' N/A.
-        Result = CInt(modGlobalFunctions.ReadCCVS())
+        Result = modGlobalFunctions.ReadCCVS()
         'check atc Switch
         If modGlobalVariables.ATCSwitch = 1 Then
             lblSwitchState.Text = "ON"

@@ -8,14 +8,14 @@ Public Class frmESCMenu
         Me.Close()
     End Sub
 
-    Private Sub frmSystemChecked_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmESCMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LabelHdr.BackColor = Color.FromArgb(0, 107, 182)
         Label1.BackColor = Color.FromArgb(0, 107, 182)
 
         Dim XResult As Long = -1
         ' Access is requested only once, on load. On failure only a message is shown, and both
         ' routine buttons stay enabled.
-        XResult = GainSecurityAccess(&H40)
+        XResult = GainSecurityAccess(nDiagSessionCustEOL)
 
         If XResult < 0 Then
             MsgBox("Unable to gain EOL security access to ECU.")

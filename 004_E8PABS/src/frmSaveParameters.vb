@@ -32,12 +32,12 @@ Public Class frmSaveParameters
         End If
 
         Dim Function_Return As Long = -1
-        Dim strAscii() As String
+        Dim strHexBytes() As String
         Dim intPtrIndex As Integer
-        Dim intAscIIIndex As Integer
+        Dim byteIndex As Integer
 
         ' A failure here is only reported, and the save still goes on.
-        Function_Return = GainSecurityAccess(64)
+        Function_Return = GainSecurityAccess(nDiagSessionCustEOL)
         If Function_Return < 0 Then
             MsgBox("Unable to gain EOL security access to ECU.")
         End If
@@ -90,11 +90,11 @@ Public Class frmSaveParameters
                 MyFile.WriteLine()
                 MyFile.Write(strHOB & strLOB & " ")
 
-                ReDim strAscii(UBound(DataBuf))
+                ReDim strHexBytes(UBound(DataBuf))
 
-                For intAscIIIndex = 0 To UBound(DataBuf)
-                    TwoDigitHex(strAscii(intAscIIIndex), Hex(DataBuf(intAscIIIndex)))
-                    MyFile.Write(strAscii(intAscIIIndex) & " ")
+                For byteIndex = 0 To UBound(DataBuf)
+                    TwoDigitHex(strHexBytes(byteIndex), Hex(DataBuf(byteIndex)))
+                    MyFile.Write(strHexBytes(byteIndex) & " ")
                 Next
             End If
         Next

@@ -59,7 +59,7 @@ Public Class frmValves
         'gain EOL security access after reading EOL config from ECU
         ReturnValue = -1
         ' A failure only shows a message; the form stays open.
-        ReturnValue = GainSecurityAccess(&H40)
+        ReturnValue = GainSecurityAccess(nDiagSessionCustEOL)
         If ReturnValue < 0 Then
             MsgBox("Unable to gain EOL security access to ECU.")
         End If
@@ -284,19 +284,15 @@ Public Class frmValves
         ValveSelected = 3
     End Sub
 
-    ''' <summary>
-    ''' The Handles clause decides which button sets the value, not the method name: RadioButton11
-    ''' gives 6, RadioButton5 gives 4, RadioButton6 gives 5.
-    ''' </summary>
-    Private Sub RadioButton5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton11.CheckedChanged
+    Private Sub RadioButton11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton11.CheckedChanged
         ValveSelected = 6
     End Sub
 
-    Private Sub RadioButton6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton5.CheckedChanged
+    Private Sub RadioButton5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton5.CheckedChanged
         ValveSelected = 4
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton6.CheckedChanged
+    Private Sub RadioButton6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton6.CheckedChanged
         ValveSelected = 5
     End Sub
 

@@ -48,7 +48,7 @@ eComError:
     End Sub
 
     Private Sub frmVoltages_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        LabelHdr.BackColor = Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(182, Byte), Integer))
+        LabelHdr.BackColor = Color.FromArgb(0, 107, 182)
 
         ' Any value other than 24 is treated as 12 V.
         If gVoltageType = 24 Then
