@@ -102,7 +102,6 @@ Public Class frmMain
         Dim cs As CryptoStream
         Dim fs As FileStream
         Dim reader As StreamReader
-        Dim decrMemString As String
 
         'Give the object a key and an initialization vector.
         'These must be the same values used to encode the data.
@@ -114,8 +113,7 @@ Public Class frmMain
         Dim desDec As ICryptoTransform = des.CreateDecryptor
         cs = New CryptoStream(fs, desDec, CryptoStreamMode.Read)
         reader = New System.IO.StreamReader(cs)
-        decrMemString = reader.ReadToEnd()
-        DecryptFileContents = decrMemString
+        DecryptFileContents = reader.ReadToEnd()
         fs.Close()
 
     End Function
@@ -460,7 +458,6 @@ ErrHandler:
                                  ByVal AddrHOB As Byte, ByVal AddrLOB As Byte) As Integer
 
         Dim intRet As Integer
-        Dim data2(UBound(Data)) As Byte
 
         intRet = WriteMemoryByAddr(DataBytes, Data(0), AddrHOB, AddrLOB, DataType.Hex)
         If intRet < 0 Then
@@ -504,7 +501,7 @@ ErrHandler:
         Dim ReadBytes() As Byte
         Dim Data() As Byte
         Dim HexAddr() As String
-        Dim NumVol As Integer = 0
+        Dim failedChecksumBlock As Integer = 0
         Dim DecryptedString As String
         Dim FileCopied As Boolean
         Dim objItem As String
@@ -560,7 +557,7 @@ ErrHandler:
             Me.Refresh()
 
             lRet = -1
-            lRet = StartDiagSession(1)
+            lRet = StartDiagSession(nDiagSessionDefault)
 
             If lRet < 0 Then
                 ListStatus.Items.Add("Unable to start diagnostic session with ECU. (Error: B2)")
@@ -721,11 +718,9 @@ ErrHandler:
                                             Me.Refresh()
 
                                             'Call the part number checking function
-                                            Dim blnSuccessful As Boolean = False
-                                            blnSuccessful = PartNumChecks()
 
                                             'Stop program if compatibility checks fail
-                                            If Not blnSuccessful Then
+                                            If Not PartNumChecks() Then
                                                 strParErrorCode = "T"
                                                 blnProgramSuccessful = False
                                                 'Unless the parameter has been skipped, set the status to'could not be set'
@@ -787,7 +782,6 @@ ErrHandler:
                                                         flag = 0
                                                         For i = 0 To UBound(MWAddrList)
                                                             flag = 0
-                                                            Dim tempString As String = MWAddrList(i).Param
                                                             Dim tempInt As Integer = MWAddrList(i).DataToSet
                                                             lRet = SetMainParameterNumeric(tempInt, i, flag)
                                                             If flag > 0 Then
@@ -908,7 +902,7 @@ ErrHandler:
                                                                     ECUVIN = ECUVIN & Chr(VINout(i))
                                                                 Next i
                                                             End If
-                                                            NumVol = 0
+                                                            failedChecksumBlock = 0
                                                             If Not ProgramMode = "diag" Then
                                                                 'Set the checksums
                                                                 lblLiveStatus.Text = "Updating checksums..."
@@ -916,41 +910,41 @@ ErrHandler:
                                                                 Application.DoEvents()
                                                                 Me.Refresh()
 
-                                                                lRet = WriteChecksum(0, 9, 0, 16, CustParam1)
+                                                                lRet = WriteChecksum(CustParam1StartAddrHOB, CustParam1StartAddrLOB, CustParam1EndAddrHOB, CustParam1EndAddrLOB, CustParam1)
 
                                                                 If lRet >= 1 Then
-                                                                    lRet = WriteChecksum(0, 18, 0, 27, CustParam2)
+                                                                    lRet = WriteChecksum(CustParam2StartAddrHOB, CustParam2StartAddrLOB, CustParam2EndAddrHOB, CustParam2EndAddrLOB, CustParam2)
 
                                                                     If lRet >= 1 Then
-                                                                        lRet = WriteChecksum(0, 64, 0, 68, CustParam3)
+                                                                        lRet = WriteChecksum(CustParam3StartAddrHOB, CustParam3StartAddrLOB, CustParam3EndAddrHOB, CustParam3EndAddrLOB, CustParam3)
 
                                                                         If lRet >= 1 Then
-                                                                            lRet = WriteChecksum(0, 224, 0, 238, CustParam4)
+                                                                            lRet = WriteChecksum(CustParam4StartAddrHOB, CustParam4StartAddrLOB, CustParam4EndAddrHOB, CustParam4EndAddrLOB, CustParam4)
 
                                                                             If lRet >= 1 Then
-                                                                                lRet = WriteChecksum(1, 0, 1, 41, ESCCustParam1)
+                                                                                lRet = WriteChecksum(ESCCustParam1StartAddrHOB, ESCCustParam1StartAddrLOB, ESCCustParam1EndAddrHOB, ESCCustParam1EndAddrLOB, ESCCustParam1)
 
                                                                                 If lRet >= 1 Then
-                                                                                    lRet = WriteChecksum(1, 226, 1, 240, ESCCustParam2)
+                                                                                    lRet = WriteChecksum(ESCCustParam2StartAddrHOB, ESCCustParam2StartAddrLOB, ESCCustParam2EndAddrHOB, ESCCustParam2EndAddrLOB, ESCCustParam2)
 
-                                                                                    If lRet < 1 Then NumVol = 6
+                                                                                    If lRet < 1 Then failedChecksumBlock = 6
                                                                                 Else
-                                                                                    NumVol = 5
+                                                                                    failedChecksumBlock = 5
                                                                                 End If
                                                                             Else
-                                                                                NumVol = 4
+                                                                                failedChecksumBlock = 4
                                                                             End If
                                                                         Else
-                                                                            NumVol = 3
+                                                                            failedChecksumBlock = 3
                                                                         End If
                                                                     Else
-                                                                        NumVol = 2
+                                                                        failedChecksumBlock = 2
                                                                     End If
                                                                 Else
-                                                                    NumVol = 1
+                                                                    failedChecksumBlock = 1
                                                                 End If
-                                                                If NumVol > 0 Then
-                                                                    ListStatus.Items.Add("Unable to write checksum to ECU:  Block " & NumVol & ". Error: B15")
+                                                                If failedChecksumBlock > 0 Then
+                                                                    ListStatus.Items.Add("Unable to write checksum to ECU:  Block " & failedChecksumBlock & ". Error: B15")
                                                                     ListStatus.Items.Add(gstrCyclePwrCall)
                                                                     strCompErrorCode = "1008"
                                                                     blnProgramSuccessful = False
@@ -1064,20 +1058,20 @@ JumpToFail:
         key = "KEY_HERE"
         iv = "IV_HERE_"
         Dim FileName As String = FilePath
-        Dim writer As String = ""
-        Dim qNum, Company As Integer
+        Dim fileText As String = ""
+        Dim lineIndex, Company As Integer
 
-        For qNum = 0 To UBound(PARFileArray)
-            writer = writer + PARFileArray(qNum) + ControlChars.CrLf
-        Next qNum
+        For lineIndex = 0 To UBound(PARFileArray)
+            fileText = fileText + PARFileArray(lineIndex) + ControlChars.CrLf
+        Next lineIndex
 
-        writer = writer + "P,COMP,R,T" + ControlChars.CrLf
+        fileText = fileText + "P,COMP,R,T" + ControlChars.CrLf
         Try
             ' Create the file for the header data to be stored in
             ' Open the file for writing
             If key = String.Empty Or iv = String.Empty Then
                 sw = New StreamWriter(FileName, False)
-                sw.Write(writer)
+                sw.Write(fileText)
                 sw.Close()
 
             Else
@@ -1092,7 +1086,7 @@ JumpToFail:
                 ' Get an encryptor.
                 enc = des.CreateEncryptor
                 cs = New CryptoStream(fs, enc, CryptoStreamMode.Write)
-                bytes = Encoding.ASCII.GetBytes(writer)
+                bytes = Encoding.ASCII.GetBytes(fileText)
                 cs.Write(bytes, 0, bytes.Length)
                 cs.Close()
                 fs.Close()
@@ -1115,26 +1109,26 @@ JumpToFail:
         Dim intRet As Integer
         Dim Data1(0) As Byte
 
-        intRet = ReadCustParam(0, 0, 0, 8, CustParamNoCheckSum)
+        intRet = ReadCustParam(CustParamNoCheckSumStartAddrHOB, CustParamNoCheckSumStartAddrLOB, CustParamNoCheckSumEndAddrHOB, CustParamNoCheckSumEndAddrLOB, CustParamNoCheckSum)
 
         If intRet >= 1 Then
 
-            intRet = ReadCustParam(0, 9, 0, 16, CustParam1)
+            intRet = ReadCustParam(CustParam1StartAddrHOB, CustParam1StartAddrLOB, CustParam1EndAddrHOB, CustParam1EndAddrLOB, CustParam1)
 
             If intRet >= 1 Then
-                intRet = ReadCustParam(0, 18, 0, 27, CustParam2)
+                intRet = ReadCustParam(CustParam2StartAddrHOB, CustParam2StartAddrLOB, CustParam2EndAddrHOB, CustParam2EndAddrLOB, CustParam2)
                 If intRet >= 1 Then
-                    intRet = ReadCustParam(0, 64, 0, 68, CustParam3)
+                    intRet = ReadCustParam(CustParam3StartAddrHOB, CustParam3StartAddrLOB, CustParam3EndAddrHOB, CustParam3EndAddrLOB, CustParam3)
                     If intRet >= 1 Then
-                        intRet = ReadCustParam(0, 224, 0, 238, CustParam4)
+                        intRet = ReadCustParam(CustParam4StartAddrHOB, CustParam4StartAddrLOB, CustParam4EndAddrHOB, CustParam4EndAddrLOB, CustParam4)
 
                         If intRet >= 1 Then
-                            intRet = ReadCustParam(1, 0, 1, 41, ESCCustParam1)
+                            intRet = ReadCustParam(ESCCustParam1StartAddrHOB, ESCCustParam1StartAddrLOB, ESCCustParam1EndAddrHOB, ESCCustParam1EndAddrLOB, ESCCustParam1)
 
 
                             If intRet >= 1 Then
 
-                                intRet = ReadCustParam(1, 226, 1, 240, ESCCustParam2)
+                                intRet = ReadCustParam(ESCCustParam2StartAddrHOB, ESCCustParam2StartAddrLOB, ESCCustParam2EndAddrHOB, ESCCustParam2EndAddrLOB, ESCCustParam2)
 
                                 If intRet >= 1 Then
                                     Return 1

@@ -41,10 +41,10 @@ Module modGlobalFunctions
 
     End Function
 
-    Public Function CollItemExists(ByVal CollectionName As Collection, ByVal strMessage As String, ByRef blnExists As Boolean)
+    Public Function CollItemExists(ByVal items As Collection, ByVal key As String, ByRef blnExists As Boolean)
 
         On Error GoTo ErrHandler
-        If VarType(CollectionName.Item(strMessage)) = VariantType.Integer Then
+        If VarType(items.Item(key)) = VariantType.Integer Then
             blnExists = True
             Exit Function
         End If

@@ -126,9 +126,7 @@ Module modParamRules
                 End If
 
             Case "007"
-                Dim IsValid As Boolean
-                IsValid = LessThan14PercentDiff(P006_intTireSizeA1, P007_intTireSizeA2)
-                If Not IsValid Then
+                If Not LessThan14PercentDiff(P006_intTireSizeA1, P007_intTireSizeA2) Then
                     ' The count is raised without growing ParameterList, so UBound stays 0. The
                     ' marking loop then runs no iterations, and the function returns 0 with only
                     ' this row's 0953 status set.
@@ -140,9 +138,7 @@ Module modParamRules
             Case "008"
                 ' The tire size difference check is skipped when P008 is 2.
                 If P008_intTireSizeA3 <> 2 Then
-                    Dim IsValid As Boolean
-                    IsValid = LessThan14PercentDiff(P006_intTireSizeA1, P008_intTireSizeA3)
-                    If Not IsValid Then
+                    If Not LessThan14PercentDiff(P006_intTireSizeA1, P008_intTireSizeA3) Then
                         ' As in case "007", only the count is raised. The function returns 0 and
                         ' no other row is marked.
                         NumListParams = NumListParams + 1

@@ -102,7 +102,7 @@ Module modPartNumChecks
         ' Reached only after a rule failed, so sInValidConfig always names a parameter here.
         strCompErrorCode = "1953,Invalid #S#M/ESC/RSC/HiSA configuration for part number"
         bVal = False
-        frmMain.ListStatus.Items.Add(sInValidConfig & " incorrect for installed ECU part number. (Error: C2)")    'SCR 61
+        frmMain.ListStatus.Items.Add(sInValidConfig & " incorrect for installed ECU part number. (Error: C2)")
         Return bVal
 
     End Function

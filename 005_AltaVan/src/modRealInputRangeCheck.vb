@@ -8,62 +8,62 @@ Module modRealInputRangeCheck
 
         Dim I As Integer
         Dim X As Integer
-        Dim iValExists As Integer
+        Dim outOfRangeCount As Integer
         Dim sWorkPar(0) As String
 
-        iValExists = UBound(sWorkPar)
-        ' Slot 0 holds a placeholder so flagged names start at index 1, and iValExists counts
+        outOfRangeCount = UBound(sWorkPar)
+        ' Slot 0 holds a placeholder so flagged names start at index 1, and outOfRangeCount counts
         ' them.
-        sWorkPar(iValExists) = "ABC"
+        sWorkPar(outOfRangeCount) = "ABC"
 
         'Range checks:
         '008 Not out of range
         If P008_intTireSizeA3 <> 2 Then
-            If P008_intTireSizeA3 >= 418 Then
+            If P008_intTireSizeA3 >= TireSizeMin Then
             Else
-                iValExists = iValExists + 1
-                ReDim Preserve sWorkPar(iValExists)
-                sWorkPar(iValExists) = "008"
+                outOfRangeCount = outOfRangeCount + 1
+                ReDim Preserve sWorkPar(outOfRangeCount)
+                sWorkPar(outOfRangeCount) = "008"
             End If
         End If
         '010 Not out of range
         If P010_intTandem <> 2 Then
             If P010_intTandem >= 51 Then
             Else
-                iValExists = iValExists + 1
-                ReDim Preserve sWorkPar(iValExists)
-                sWorkPar(iValExists) = "010"
+                outOfRangeCount = outOfRangeCount + 1
+                ReDim Preserve sWorkPar(outOfRangeCount)
+                sWorkPar(outOfRangeCount) = "010"
             End If
         End If
         '024 Not out of range
         If P024_intESCCalRightVal <> 2 Then
             If P024_intESCCalRightVal >= 8 Then
             Else
-                iValExists = iValExists + 1
-                ReDim Preserve sWorkPar(iValExists)
-                sWorkPar(iValExists) = "024"
+                outOfRangeCount = outOfRangeCount + 1
+                ReDim Preserve sWorkPar(outOfRangeCount)
+                sWorkPar(outOfRangeCount) = "024"
             End If
         End If
         '025 Not out of range
         If P025_intESCCalLeftVal <> 2 Then
             If P025_intESCCalLeftVal >= 8 Then
             Else
-                iValExists = iValExists + 1
-                ReDim Preserve sWorkPar(iValExists)
-                sWorkPar(iValExists) = "025"
+                outOfRangeCount = outOfRangeCount + 1
+                ReDim Preserve sWorkPar(outOfRangeCount)
+                sWorkPar(outOfRangeCount) = "025"
             End If
         End If
         '035 Not out of range
         If P035_intMassCalc <> 2 Then
             If P035_intMassCalc >= 4 Then
             Else
-                iValExists = iValExists + 1
-                ReDim Preserve sWorkPar(iValExists)
-                sWorkPar(iValExists) = "035"
+                outOfRangeCount = outOfRangeCount + 1
+                ReDim Preserve sWorkPar(outOfRangeCount)
+                sWorkPar(outOfRangeCount) = "035"
             End If
         End If
 
-        If iValExists > 0 Then
+        If outOfRangeCount > 0 Then
             For I = 1 To UBound(sWorkPar)
                 For X = 0 To UBound(PARRec)
                     If PARRec(X).sName = sWorkPar(I) Then

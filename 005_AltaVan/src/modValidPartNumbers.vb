@@ -172,7 +172,7 @@ Module modValidPartNumbers
                 Else
                     sInValidConfig = "015"
                 End If
-            Case "4008601190"   'Valve Washing PN. SCR 77
+            Case "4008601190"   'Valve Washing PN.
 
                 strOEM = "Dalnemex"
                 If P003_strBaseConfig <> "4S4M" Then
@@ -190,7 +190,7 @@ Module modValidPartNumbers
                 End If
 
             ' Same as 4008601190 except that ATC must be on.
-            Case "4008601200"   'Valve Washing PN. SCR 77
+            Case "4008601200"   'Valve Washing PN.
                 strOEM = "Dalnemex"
                 If P003_strBaseConfig <> "4S4M" Then
                     sInValidConfig = "003"
@@ -280,7 +280,7 @@ Module modValidPartNumbers
         ' parameter.
         strCompErrorCode = "1953,Invalid #S#M/ESC/RSC/HiSA configuration for part number"
         bVal = False
-        frmMain.ListStatus.Items.Add("Parameter " & sInValidConfig & " incorrect for this Solmeza MIRABEX kit part number (" & gsMWPartNumECU & ").")    'SCR 61
+        frmMain.ListStatus.Items.Add("Parameter " & sInValidConfig & " incorrect for this Solmeza MIRABEX kit part number (" & gsMWPartNumECU & ").")
         Return bVal
 
     End Function
