@@ -197,10 +197,9 @@ Partial Public Class frmCalibrate
         Return (0.1 * x)
     End Function
 
-    Private Function kPaToPSICalc(ByVal x As Integer) As Decimal
-        ' The parameter is Integer, so the Decimal from kPaCalc is converted before scaling and
-        ' its tenths are lost. For example, raw 6505 gives 650.5 kPa, which is passed as 650 and
-        ' shows 94.27 psi.
+    Private Function kPaToPSICalc(ByVal x As Decimal) As Decimal
+        ' The Decimal from kPaCalc keeps its tenths. For example, raw 6505 gives 650.5 kPa and
+        ' shows 94.35 psi.
         Return Math.Round((x * 0.145037738), 2)
     End Function
 
@@ -579,7 +578,7 @@ Partial Public Class frmCalibrate
         If boolMidCal = True Then
             If MsgBox("Calibration not completed! Checksum fault will be active if calibration is not completed." + vbCrLf + vbCrLf + _
                       "Are you sure you want to exit calibration? Selecting NO will allow you to continue the calibration process.", _
-                      MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Exit Sub
+                      MsgBoxStyle.YesNo + MsgBoxStyle.Critical) <> MsgBoxResult.Yes Then Exit Sub
         End If
         Disconnect()
         Me.Close()
