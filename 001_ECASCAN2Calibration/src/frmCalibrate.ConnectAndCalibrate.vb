@@ -477,7 +477,7 @@ Partial Public Class frmCalibrate
 
         'if not prompted yet show the safety warning.
         If Not (boolPrompted) Then
-            If MsgBox("ATTENTION! Activation of components may trigger sudden movement of the vehicle/machine." + vbNewLine + vbNewLine + "CAUTION! RISK OF INJURY!" + vbNewLine + vbNewLine + "Have you taken all security measures which are required in order to avoid injury to person and material assets?", vbYesNo + vbCritical + vbQuestion) = vbYes Then
+            If MsgBox("ATTENTION! Activation of components may trigger sudden movement of the vehicle/machine." + vbNewLine + vbNewLine + "CAUTION! RISK OF INJURY!" + vbNewLine + vbNewLine + "Have you taken all security measures which are required in order to avoid injury to person and material assets?", vbYesNo + vbCritical) = vbYes Then
                 'confirmed so make it true and don't prompt again
                 boolPrompted = True
                 If ConnectToECU() < 0 Then
@@ -523,6 +523,7 @@ Partial Public Class frmCalibrate
                 lRet = GainSecurityAccess()
                 If lRet < 0 Then
                     lblStatus.Text = "Unable to gain security access to save pressure values to ECU."
+                    Exit Sub
                 End If
             End If
 
