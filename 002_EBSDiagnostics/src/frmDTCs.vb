@@ -42,7 +42,7 @@ Public Class frmDTCs
         ' the read repeated. The initial 69-byte buffer holds 17 faults (17 * 4 = 68).
         Do
             If numReturned * bytesPerFMI > UBound(returnedBytes) Then
-                Dim tempBytes(numReturned * bytesPerFMI - 1) As Byte
+                Dim tempBytes(numReturned * bytesPerFMI) As Byte
 
                 returnedBytes = tempBytes
             End If
@@ -53,11 +53,13 @@ Public Class frmDTCs
             numReturned = ReadAllFaults(UBound(returnedBytes), returnedBytes(0))
 
             ' A negative count means the read failed and zero means no faults. Both leave the list
-            ' empty, and the count labels keep their earlier text.
+            ' empty, and zero faults also sets the count labels to zero.
             If numReturned < 0 Then
                 MsgBox("Unable to read ECU faults.")
                 Exit Sub
             ElseIf numReturned = 0 Then
+                lblNumActive.Text = NumActiveFMIs
+                lblNumStored.Text = NumStoredFMIs
                 MsgBox("No faults detected.")
                 Exit Sub
             End If
