@@ -14,7 +14,7 @@ Public Class frmEBSMain
     ''' </summary>
     Private Sub frmEBSMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'ECU Data Attributes
-        Dim VehicConfig As Long
+        Dim VehicConfig As String
         Dim ECUPartNum As Byte()
         Dim ECUSerialNum As Byte()
         Dim ECUManufDate As Byte()
@@ -142,10 +142,9 @@ Public Class frmEBSMain
                                 strVehiMod2 = "4x4"
                                 strVehiMod3 = "6x4"
                                 strVehiMod4 = "6x6"
-                                ' Hex drops leading zeros and the concatenation is stored back
-                                ' into a Long each pass. Bytes 01 00 give "1", then "10", then 10,
-                                ' which matches the 4x2 case. Bytes 05 05 give 55 (6x6). Any other
-                                ' value leaves the field empty.
+                                ' Hex drops leading zeros and the pieces are joined as text. Bytes
+                                ' 01 00 give "1", then "10", which matches the 4x2 case. Bytes 05 05
+                                ' give "55" (6x6). Any other value leaves the field empty.
                                 If VehicConfig = "10" Then  '4x2
                                     Me.txtVehicleConfig.Text = strVehiMod
                                 Else
@@ -289,6 +288,7 @@ L0:
     End Sub
 
     Private Sub ExitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
+        Disconnect()
         Me.Close()
     End Sub
 
