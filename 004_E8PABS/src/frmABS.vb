@@ -29,7 +29,7 @@ Public Class frmABS
 
             readResult = DLLFunctions.ReadDataByID(2, DataByte(0), 9, 0)
 
-            If bComErrorCount > 3 Then
+            If readResult < 0 Then
                 MsgBox("Possible loss of communications.  Please check connection.")
                 bComErrorCount = 0
 
@@ -64,6 +64,7 @@ Public Class frmABS
         Dim ABSCount As Integer
 
         Dim ComResult As Integer
+        Dim TimerWasOn As Boolean
 
         ' Any runtime error jumps to the end and ends the refresh with no message.
         On Error GoTo ErrorHandler
@@ -100,7 +101,10 @@ Public Class frmABS
         ComResult = DLLFunctions.ReadDataByID(2, ABSCountData(0), 241, 1)
 
         If (ComResult < 0) Then
+            TimerWasOn = Timer1.Enabled
+            Timer1.Enabled = False
             MsgBox("Unable to read current ABS counts.")
+            Timer1.Enabled = TimerWasOn
             Exit Function
         End If
 
