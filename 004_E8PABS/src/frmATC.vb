@@ -124,7 +124,7 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-
+        MsgBox("Unable to turn enable ATC.")
     End Sub
 
     Private Sub cmdDisableATC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDisableATC.Click
@@ -150,7 +150,7 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-
+        MsgBox("Unable to turn disable ATC.")
     End Sub
 
     Private Sub cmdOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOn.Click
@@ -188,7 +188,7 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-
+        MsgBox("Unable to turn on ATC Lamp.")
     End Sub
 
     Private Sub cmdOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOff.Click
@@ -225,7 +225,7 @@ ErrorHandler:
         End If
         Exit Sub
 ErrorHandler:
-
+        MsgBox("Unable to turn off ATC Lamp.")
     End Sub
 
 
