@@ -61,6 +61,7 @@ Public Class frmE8Main
                         RetVal = Disconnect()
                         RetVal = LoadTBExe("PABS_J1939.exe")
                         Me.Close()
+                        Exit Sub
                     Else
                         MsgBox("This is not an E8 Tractor ABS unit.")
                     End If
@@ -295,9 +296,9 @@ Public Class frmE8Main
         Dim WheelSensor As Double
         Dim SensorData(2) As Byte
         Dim k As Integer
-        ' bytReadTry is local, so it starts at zero on each tick. The warning therefore needs more
-        ' than six failed reads within a single tick.
-        Dim bytReadTry As Integer
+        ' bytReadTry is static, so it keeps its count across ticks. The warning therefore needs more
+        ' than six failed reads in a row.
+        Static bytReadTry As Integer
         Dim lngReadTry As Long
         lngReadTry = -1
         lngReadTry = Fn_ReadNumberOfDTCs()
@@ -310,11 +311,16 @@ Public Class frmE8Main
                 bytReadTry = bytReadTry + 1
                 lngReadTry = ReadDataByID(2, SensorData(0), &HD0, &H10 + k)
                 If bytReadTry > 6 Then
+                    Timer1.Enabled = False
                     MsgBox("Possible loss of communications.  Please check connection.")
+                    Timer1.Enabled = True
                     bytReadTry = 0
                 End If
             Else
                 bytReadTry = 0
+            End If
+            If lngReadTry < 0 Then
+                Continue For
             End If
 
             ' Raw value is high byte * 256 + low byte at 0.0066 mph per count. Example: &H0B, &HB8
