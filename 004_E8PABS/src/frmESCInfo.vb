@@ -45,6 +45,10 @@ Public Class frmESCInfo
         Dim databyte2(3) As Byte
         RetVal = -1
         RetVal = ReadDataByID(2, databyte2(0), &HD0, &H70)
+        If RetVal < 0 Then
+            MsgBox("Unable to read calibration status info.")
+            Exit Sub
+        End If
         ' A status reads Complete when its bit in the second byte is clear: 0x01 straight driving,
         ' 0x08 steering ratio, 0x10 end of line.
         If (databyte2(1) And &H1) = 0 Then
