@@ -26,6 +26,7 @@ Public Class frmHillStart
 
         RetVal = ReadDataByID(1, PressureReading(0), &HD0, 50)
         If RetVal < 0 Then
+            Timer1.Enabled = False
             MsgBox("Unable to read Pressure Sensor.")
             GoTo BrakeReadErr
         End If
@@ -39,6 +40,7 @@ Public Class frmHillStart
         Else
             lblBrakePedal.Text = "N/A"
             lblBrakePedal.ForeColor = Color.Black
+            lblBrakePedal.BackColor = Color.White
         End If
         ' Each count is 19.6 mV and readings at or below 500 mV show 0 psi. Example: 50 counts
         ' give 980 mV, (980 - 500) / 400 = 1.2 bar, times 14.5 = 17.4 psi.
