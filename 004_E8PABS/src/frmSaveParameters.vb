@@ -58,6 +58,7 @@ Public Class frmSaveParameters
         If (Function_Return <> 0) Then
             ' oops, error loading the DataID list.
             MsgBox("Error loading the DataID list.")
+            MyFile.Close()
             Exit Sub
         End If
 
