@@ -105,10 +105,10 @@ Public Class frmValves
         ElseIf ValveSelected = 6 Then
             ' For 6, valves 0 to gNumModulators-1 are cycled one after another.
             For i = 0 To gNumModulators - 1 'cycle all valves
-                CycleValve(i)
+                ReturnValue = Math.Min(ReturnValue, CycleValve(i))
             Next
         Else
-            CycleValve(ValveSelected)
+            ReturnValue = CycleValve(ValveSelected)
         End If
 
 
@@ -126,10 +126,11 @@ Public Class frmValves
     Private Sub ActivateATCValve()
 
         Dim ReturnValue As Integer
+        Dim Selected As Integer = ValveSelected
 
         ' open ATC Valve
         txtStatus.Text = "ATC ValveINCREASE"
-        ReturnValue = ActivateValve(ValveSelected, &H8C, 0, 0)
+        ReturnValue = ActivateValve(Selected, &H8C, 0, 0)
 
         'close ATC Valve with a delay
         System.Threading.Thread.Sleep(300)
@@ -137,13 +138,17 @@ Public Class frmValves
         txtStatus.Text = "ATC Valve HOLD"
         ' Adding 4 moves 7 to table entry 11 and 8 to entry 12, so the closing steps address
         ' different entries from the opening one.
-        ReturnValue = ActivateValve(ValveSelected + 4, &H0, 0, 0)
+        ReturnValue = Math.Min(ReturnValue, ActivateValve(Selected + 4, &H0, 0, 0))
         System.Windows.Forms.Application.DoEvents()
         System.Threading.Thread.Sleep(300)
         System.Windows.Forms.Application.DoEvents()
 
         'switch off ATC Valve
-        ReturnValue = ActivateValve(ValveSelected + 4, &H0, 0, 0)
+        ReturnValue = Math.Min(ReturnValue, ActivateValve(Selected + 4, &H0, 0, 0))
+
+        If ReturnValue < 0 Then
+            MsgBox("Unable to activate valve.")
+        End If
 
     End Sub
 
@@ -164,7 +169,6 @@ Public Class frmValves
         '      0xFF    X    |   1  0   DUMP
         '      0x00   0x00  |   0  0   HOLD
 
-        txtStatus.Text = "Trailer Brake Valve HOLD    "
         ' Fields 0 to 2 of this shared buffer are overwritten by every valve call.
         Fn_IOControlData(0) = &H8
         Fn_IOControlData(1) = &HFF
@@ -174,7 +178,8 @@ Public Class frmValves
         ' passes of 2 s take about 6 s.
         For i = 1 To 3
 
-            ReturnValue = DLLFunctions.IOControl(&H3, Fn_IOControlData(0), &H0&, &H1&, 3)
+            txtStatus.Text = "Trailer Brake Valve HOLD    "
+            ReturnValue = Math.Min(ReturnValue, DLLFunctions.IOControl(&H3, Fn_IOControlData(0), &H0&, &H1&, 3))
             System.Threading.Thread.Sleep(1000)
             System.Windows.Forms.Application.DoEvents()
 
@@ -182,6 +187,10 @@ Public Class frmValves
             System.Threading.Thread.Sleep(1000)
             System.Windows.Forms.Application.DoEvents()
         Next 'i
+
+        If ReturnValue < 0 Then
+            MsgBox("Unable to activate valve.")
+        End If
 
 
 
