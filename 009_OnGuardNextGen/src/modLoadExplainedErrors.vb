@@ -95,7 +95,7 @@ Module modLoadExplainedErrors
         aryExplainedErrors(54) = "CAN Out of Range for signal ERC1_ACTRET_PERTRQ from Driveline Retarder"
         aryExplainedErrors(55) = "CAN Out of Range for signal ERC1_RETSEL_NONENG from Driveline Retarder"
         aryExplainedErrors(56) = "CAN Out of Range for signal ERC1_DDRET_PERTRQ from Driveline Retarder"
-        aryExplainedErrors(57) = "CAB Out of Range for signal ERC1_ACTMAX_PERTRQ from Driveline Retarder"
+        aryExplainedErrors(57) = "CAN Out of Range for signal ERC1_ACTMAX_PERTRQ from Driveline Retarder"
 
         aryExplainedErrors(58) = "CAN Time Out ERC1 from Engine Retarder"
         aryExplainedErrors(59) = "CAN Out of Range for signal ERC1_ACTRET_PERTRQ from Engine Retarder"
