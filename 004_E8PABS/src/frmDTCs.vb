@@ -46,17 +46,19 @@ Private Sub frmDTCs_Load(ByVal sender As System.Object, ByVal e As System.EventA
         ' NumFaults is 0 on the first pass, so the buffer is only resized after the unit reports
         ' more faults than fit.
         If NumFaults * BytesPerFault > UBound(bytBuffer) Then
-            ReDim bytBuffer(NumFaults * BytesPerFault - 1)
+            ReDim bytBuffer(NumFaults * BytesPerFault)
         End If
 
         System.Threading.Thread.Sleep(100)  ' wait 100ms
         NumFaults = DLLFunctions.ReadAllFaults(UBound(bytBuffer), bytBuffer(0))
         ' A negative count means the read failed and zero means no faults. Both leave the list
-        ' already cleared and the count labels unchanged.
+        ' already cleared, and zero faults also sets the count labels to zero.
         If NumFaults < 0 Then
             MsgBox("Unable to read ECU faults.")
             Exit Sub
         ElseIf NumFaults = 0 Then
+            lblNumActive.Text = CStr(Active)
+            lblNumStored.Text = CStr(Stored)
             MsgBox("No faults detected.")
             Exit Sub
         End If

@@ -46,7 +46,7 @@ Public Class frmDTCs
         Do
             If (faultCount * bytesPerFault) > UBound(lstFaultBytes) Then
                 ' -- resize the array in correlation to the amount of faults returned by the ECU
-                ReDim lstFaultBytes((faultCount * bytesPerFault) - 1)
+                ReDim lstFaultBytes(faultCount * bytesPerFault)
             End If
 
             ' calling this way to avoid comm timeout of 503
@@ -55,11 +55,13 @@ Public Class frmDTCs
             faultCount = DLLFunctions.ReadAllFaults(UBound(lstFaultBytes), lstFaultBytes(0))
 
             ' A negative count means the read failed and zero means no faults. Both leave the list
-            ' empty because it was cleared above, and the count labels keep their previous text.
+            ' empty because it was cleared above, and zero faults also sets the count labels to zero.
             If faultCount < 0 Then
                 MsgBox("Unable to read ECU faults.")
                 Exit Sub
             ElseIf faultCount = 0 Then
+                lblNumActive.Text = activeCount
+                lblNumStored.Text = storedCount
                 MsgBox("No faults detected.")
                 Exit Sub
             End If
