@@ -367,6 +367,7 @@ Public Class frmE8Main
 
     End Sub
     Private Sub ExitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
+        Disconnect()
         Me.Close()
     End Sub
 

@@ -296,6 +296,7 @@ InitializationError:
     End Sub
 
     Private Sub ExitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
+        Disconnect()
         Me.Close()
     End Sub
 
