@@ -25,6 +25,17 @@ Public Class EBSTests
         Loop
     End Sub
 
+    ''' <summary>Points the stand-in at the EBS unit with lines added; a later did line replaces the earlier one.</summary>
+    Private Shared Sub UseUnitWith(ByVal ParamArray lines As String())
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(dir, "stubs/units/ebs.txt"))
+            dir = Path.GetDirectoryName(dir.TrimEnd("/"c))
+        Loop
+        Dim unit As String = Path.GetTempFileName()
+        File.WriteAllLines(unit, File.ReadAllLines(Path.Combine(dir, "stubs/units/ebs.txt")).Concat(lines))
+        Environment.SetEnvironmentVariable("J1939DIAG_UDS_UNIT", unit)
+    End Sub
+
     Private Shared Function Boxes(ByVal f As frmEBSMain) As String()
         Return {f.txtEcuPartNum.Text, f.txtEcuSerialNum.Text, f.txtEcuManufacDate.Text, f.txtVehicleConfig.Text, f.txtEbsVehicleMod.Text, f.txtEbsSWNum.Text, f.txtEbsSWVer.Text}
     End Function
@@ -53,6 +64,18 @@ Public Class EBSTests
                End Sub)
         Assert.Empty(ui.Messages)
         Assert.Equal({"125A3456", "0123456789A", "2024-6-17", "6x4", "Tractor", "44855123401", "EBS5.12"}, shown)
+
+        ' A configuration byte with a hex letter matches no configuration, and the later fields are still read.
+        UseUnitWith("did 0301 0A 00")
+        ui = New UiRunner
+        ui.Run(Sub()
+                   Using f As New frmEBSMain
+                       f.Show()
+                       shown = Boxes(f)
+                   End Using
+               End Sub)
+        Assert.Empty(ui.Messages)
+        Assert.Equal({"125A3456", "0123456789A", "2024-6-17", "", "Tractor", "44855123401", "EBS5.12"}, shown)
     End Sub
 
     <Fact>
@@ -118,7 +141,7 @@ Public Class EBSTests
 
     <Fact>
     Public Sub AdapterSelectionReloadsExitAndCloseDisconnect()
-        Dim reloaded As String = Nothing, exited As Boolean, closed As Boolean, link As Long
+        Dim reloaded As String = Nothing, exited As Boolean, closed As Boolean, exitLink As Long, link As Long
         Dim ui As New UiRunner
         WithAdapterSelection(ui, Sub()
                        Using f As New frmEBSMain
@@ -128,6 +151,7 @@ Public Class EBSTests
                            reloaded = f.txtEcuPartNum.Text
                            f.ExitToolStripMenuItem1.PerformClick()
                            exited = f.IsDisposed
+                           exitLink = TesterPresent()
                        End Using
                        Using f As New frmEBSMain
                            f.Show()
@@ -140,6 +164,7 @@ Public Class EBSTests
         Assert.Equal("125A3456", reloaded)
         Assert.True(exited)
         Assert.True(closed)
+        Assert.True(exitLink < 0)
         Assert.True(link < 0)
     End Sub
 
@@ -157,6 +182,15 @@ Public Class EBSTests
                       "Stored" & vbTab & vbTab & "520205" & vbTab & vbTab & "13" & vbTab & aryDTCSystem(262),
                       "Active" & vbTab & vbTab & "4321" & vbTab & vbTab & "07" & vbTab & "Not found. Contact Solmeza ValsaNor at 555-010-0100 (555-010-0199) for further assistance."}, rows)
         Assert.Equal({"3", "2"}, counts)
+    End Sub
+
+    <Fact>
+    Public Sub ListsMoreFaultsThanTheFirstBufferHolds()
+        UseUnitWith(Enumerable.Range(1, 13).Select(Function(k) "fault " & (1000 + k) & " 2 09").ToArray())
+        Dim rows As Integer
+        Dim ui = OnDTCs(Sub(d) rows = d.ListDTCs.Items.Count)
+        Assert.Empty(ui.Messages)
+        Assert.Equal(18, rows)
     End Sub
 
     <Fact>
@@ -190,13 +224,15 @@ Public Class EBSTests
 
     <Fact>
     Public Sub ClearEmptiesTheList()
-        Dim left As Integer = -1
+        Dim left As Integer = -1, counts As String() = Nothing
         Dim ui = OnDTCs(Sub(d)
                             d.btnClearFaults.PerformClick()
                             left = d.ListDTCs.Items.Count
+                            counts = {d.lblNumActive.Text, d.lblNumStored.Text}
                         End Sub)
         Assert.Equal({"DTCs have been cleared." & Chr(13) & Chr(13) & "DTC list will now refresh.", "No faults detected."}, ui.Messages.ToArray())
         Assert.Equal(0, left)
+        Assert.Equal({"0", "0"}, counts)
     End Sub
 
     Private Shared Function Descendants(ByVal c As Control) As IEnumerable(Of Control)

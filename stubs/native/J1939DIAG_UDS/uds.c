@@ -316,7 +316,7 @@ int ReadAllFaults(int nLen, uint8_t *faultList)
 {
     HOOK("ReadAllFaults", nLen, faultList, faultList, 0, 0);
     CONNECTED();
-    int count = uds.nfaults < 17 ? uds.nfaults : 17;
+    int count = uds.nfaults;
     for (int i = 0; i < count && (i + 1) * 4 <= nLen; i++) {
         uds_dtc_bytes(&uds.faults[i], faultList + i * 4);
         faultList[i * 4 + 3] = uds.faults[i].status;
