@@ -90,9 +90,9 @@ Public Class frmValves
         btnClose.Enabled = False
 
         If ValveSelected = 7 Or ValveSelected = 8 Then
-            ActivateATCValve()
+            ReturnValue = ActivateATCValve()
         ElseIf ValveSelected = 9 Then
-            ActivateTBV()
+            ReturnValue = ActivateTBV()
         ElseIf ValveSelected = 10 Then
 
             txtStatus.Text = "TBV + ABS Valve INCREASE"
@@ -123,7 +123,7 @@ Public Class frmValves
 
     End Sub
 
-    Private Sub ActivateATCValve()
+    Private Function ActivateATCValve() As Integer
 
         Dim ReturnValue As Integer
         Dim Selected As Integer = ValveSelected
@@ -146,13 +146,10 @@ Public Class frmValves
         'switch off ATC Valve
         ReturnValue = Math.Min(ReturnValue, ActivateValve(Selected + 4, &H0, 0, 0))
 
-        If ReturnValue < 0 Then
-            MsgBox("Unable to activate valve.")
-        End If
+        Return ReturnValue
+    End Function
 
-    End Sub
-
-    Private Sub ActivateTBV()
+    Private Function ActivateTBV() As Integer
 
         'BYTE DECREASE
         'BYTE INCREASE
@@ -188,13 +185,10 @@ Public Class frmValves
             System.Windows.Forms.Application.DoEvents()
         Next 'i
 
-        If ReturnValue < 0 Then
-            MsgBox("Unable to activate valve.")
-        End If
+        Return ReturnValue
 
 
-
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Which indexes a 13-entry table, so it must be 0 to 12. Duration 0 sends one request with no
