@@ -40,6 +40,18 @@ Public Class EBSTests
         Return {f.txtEcuPartNum.Text, f.txtEcuSerialNum.Text, f.txtEcuManufacDate.Text, f.txtVehicleConfig.Text, f.txtEbsVehicleMod.Text, f.txtEbsSWNum.Text, f.txtEbsSWVer.Text}
     End Function
 
+    ''' <summary>Opens and closes the main screen through ui; returns what its boxes showed.</summary>
+    Private Shared Function ShowMain(ByVal ui As UiRunner) As String()
+        Dim shown As String() = Nothing
+        ui.Run(Sub()
+                   Using f As New frmEBSMain
+                       f.Show()
+                       shown = Boxes(f)
+                   End Using
+               End Sub)
+        Return shown
+    End Function
+
     ''' <summary>Runs code on the DTC screen of a connected unit.</summary>
     Private Shared Function OnDTCs(ByVal action As Action(Of frmDTCs), Optional ByVal ui As UiRunner = Nothing) As UiRunner
         ui = If(ui, New UiRunner)
@@ -55,25 +67,15 @@ Public Class EBSTests
 
     <Fact>
     Public Sub ConnectShowsTheUnitsIdentification()
-        Dim ui As New UiRunner, shown As String() = Nothing
-        ui.Run(Sub()
-                   Using f As New frmEBSMain
-                       f.Show()
-                       shown = Boxes(f)
-                   End Using
-               End Sub)
+        Dim ui As New UiRunner
+        Dim shown As String() = ShowMain(ui)
         Assert.Empty(ui.Messages)
         Assert.Equal({"125A3456", "0123456789A", "2024-6-17", "6x4", "Tractor", "44855123401", "EBS5.12"}, shown)
 
         ' A configuration byte with a hex letter matches no configuration, and the later fields are still read.
         UseUnitWith("did 0301 0A 00")
         ui = New UiRunner
-        ui.Run(Sub()
-                   Using f As New frmEBSMain
-                       f.Show()
-                       shown = Boxes(f)
-                   End Using
-               End Sub)
+        shown = ShowMain(ui)
         Assert.Empty(ui.Messages)
         Assert.Equal({"125A3456", "0123456789A", "2024-6-17", "", "Tractor", "44855123401", "EBS5.12"}, shown)
     End Sub
@@ -83,13 +85,8 @@ Public Class EBSTests
         Using key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Solmeza MIRABEX\Solmeza MIRABEX PC Diagnostics")
             key.DeleteValue("Vendor", False)
         End Using
-        Dim ui As New UiRunner, shown As String() = Nothing
-        ui.Run(Sub()
-                   Using f As New frmEBSMain
-                       f.Show()
-                       shown = Boxes(f)
-                   End Using
-               End Sub)
+        Dim ui As New UiRunner
+        Dim shown As String() = ShowMain(ui)
         Assert.Equal({"Ensure that correct adapter is selected in Adapter Selection."}, ui.Messages.ToArray())
         Assert.All(shown, Sub(s) Assert.Equal("", s))
 
