@@ -99,7 +99,7 @@ Public Class frmESC
         Dim LeftRatioData(3) As Byte
         RetVal = -1
         RetVal = ReadDataByID(2, RatioData(0), 208, 87)
-        RetVal = ReadDataByID(2, LeftRatioData(0), 208, 88)
+        If RetVal >= 0 Then RetVal = ReadDataByID(2, LeftRatioData(0), 208, 88)
         If RetVal < 0 Then
             MsgBox("Unable to read steering ratios.")
             Exit Sub
@@ -117,6 +117,10 @@ Public Class frmESC
         Dim EOLData(3) As Byte
         RetVal = -1
         RetVal = ReadDataByID(2, EOLData(0), 208, 112)
+        If RetVal < 0 Then
+            MsgBox("Unable to read ESC EOL status.")
+            Exit Sub
+        End If
         ' Bit 4 of the second byte is clear when EOL is complete. The "Complete" text is padded to
         ' the same length as "Not Complete".
         If (EOLData(1) And &H10) = 0 Then
@@ -132,7 +136,7 @@ Public Class frmESC
         Dim LateralAccelData(3) As Byte
         RetVal = -1
         RetVal = ReadDataByID(2, MeasureData(0), 208, 81)
-        RetVal = ReadDataByID(2, LateralAccelData(0), 208, 82)
+        If RetVal >= 0 Then RetVal = ReadDataByID(2, LateralAccelData(0), 208, 82)
         If RetVal < 0 Then
             MsgBox("Unable to read ESC measurement data.")
             Exit Sub
