@@ -32,6 +32,7 @@ Public Class frmEBSMain
         Dim strVehiMod3 As String
         Dim strVehiMod4 As String
         Dim strPartNum As String
+        Dim strPad As String = ""
         Dim strMonth As String
         Dim strDay As String
         Dim strYear As String
@@ -88,9 +89,8 @@ Public Class frmEBSMain
                 Else
                     strPartNum = ""
                     For i = 0 To UBound(ECUPartNum)
-                        ' Bytes are not padded, so the text length varies. Bytes 12 05 0A give
-                        ' "125A".
-                        strPartNum = strPartNum & Hex(ECUPartNum(i))
+                        ' Each byte gives two hex digits. Bytes 12 05 0A give "12050A".
+                        strPartNum = strPartNum & TwoDigitHex(strPad, Hex(ECUPartNum(i)))
                     Next
                     Me.txtEcuPartNum.Text = strPartNum
                     gstrPartNumber = strPartNum
@@ -104,7 +104,7 @@ Public Class frmEBSMain
                     Else
                         Me.txtEcuSerialNum.Text = ""
                         For i = 0 To 5
-                            Me.txtEcuSerialNum.Text = Me.txtEcuSerialNum.Text & Hex(ECUSerialNum(i))
+                            Me.txtEcuSerialNum.Text = Me.txtEcuSerialNum.Text & TwoDigitHex(strPad, Hex(ECUSerialNum(i)))
                         Next
                         gstrSerialNumber = Me.txtEcuSerialNum.Text
 
@@ -117,10 +117,10 @@ Public Class frmEBSMain
                         Else
                             strYear = ""
                             For i = 0 To 1
-                                strYear = strYear & Hex(ECUManufDate(i))
+                                strYear = strYear & TwoDigitHex(strPad, Hex(ECUManufDate(i)))
                             Next
                             ' The first two bytes form the leading part and each later byte
-                            ' follows a dash. Bytes 01 02 03 04 give "12-3-4".
+                            ' follows a dash. Bytes 01 02 03 04 give "0102-3-4".
                             strMonth = "-" & Hex(ECUManufDate(2))
                             strDay = "-" & Hex(ECUManufDate(3))
                             Me.txtEcuManufacDate.Text = ""
@@ -195,7 +195,7 @@ Public Class frmEBSMain
                                     Else
                                         Me.txtEbsSWNum.Text = ""
                                         For i = 0 To UBound(TbDtEbsSwNum)
-                                            Me.txtEbsSWNum.Text = Me.txtEbsSWNum.Text & Hex(TbDtEbsSwNum(i))
+                                            Me.txtEbsSWNum.Text = Me.txtEbsSWNum.Text & TwoDigitHex(strPad, Hex(TbDtEbsSwNum(i)))
                                         Next
 
                                         'EBS Software Version'

@@ -70,14 +70,15 @@ Public Class EBSTests
         Dim ui As New UiRunner
         Dim shown As String() = ShowMain(ui)
         Assert.Empty(ui.Messages)
-        Assert.Equal({"125A3456", "0123456789A", "2024-6-17", "6x4", "Tractor", "44855123401", "EBS5.12"}, shown)
+        Assert.Equal({"12050A3456", "00123456789A", "2024-6-17", "6x4", "Tractor", "44085512340001", "EBS5.12"}, shown)
 
         ' A configuration byte with a hex letter matches no configuration, and the later fields are still read.
-        UseUnitWith("did 0301 0A 00")
+        ' A year byte below 10 keeps its zero.
+        UseUnitWith("did 0301 0A 00", "did F18B 20 05 06 17")
         ui = New UiRunner
         shown = ShowMain(ui)
         Assert.Empty(ui.Messages)
-        Assert.Equal({"125A3456", "0123456789A", "2024-6-17", "", "Tractor", "44855123401", "EBS5.12"}, shown)
+        Assert.Equal({"12050A3456", "00123456789A", "2005-6-17", "", "Tractor", "44085512340001", "EBS5.12"}, shown)
     End Sub
 
     <Fact>
@@ -158,7 +159,7 @@ Public Class EBSTests
                        End Using
                    End Sub)
         Assert.Empty(ui.Messages)
-        Assert.Equal("125A3456", reloaded)
+        Assert.Equal("12050A3456", reloaded)
         Assert.True(exited)
         Assert.True(closed)
         Assert.True(exitLink < 0)
