@@ -677,7 +677,7 @@ Module modParamRules
         MWAddrList(x).NumBitsToChange = 8
         MWAddrList(x).StartBitToChange = 0
         MWAddrList(x).Param = "007"
-        MWAddrList(x).DataToSet = CInt(TireSizeRPMtoMM(P006_intTireSizeA1) / 25)
+        MWAddrList(x).DataToSet = CInt(TireSizeRPMtoMM(P007_intTireSizeA2) / 25)
 
         x = x + 1
         MWAddrList(x).AddrHOB = &H0
@@ -686,7 +686,8 @@ Module modParamRules
         MWAddrList(x).NumBitsToChange = 8
         MWAddrList(x).StartBitToChange = 0
         MWAddrList(x).Param = "008"
-        MWAddrList(x).DataToSet = CInt(TireSizeRPMtoMM(P006_intTireSizeA1) / 25)
+        ' A third tire size of 2 means no third axle (4X2, 4X4); the first axle's size is written then.
+        MWAddrList(x).DataToSet = CInt(TireSizeRPMtoMM(If(P008_intTireSizeA3 = 2, P006_intTireSizeA1, P008_intTireSizeA3)) / 25)
 
         x = x + 1
         ' The upper nibble of 0x000E byte 0 is written only with RSC or ESC, and only for the

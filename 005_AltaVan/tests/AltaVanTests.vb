@@ -114,8 +114,8 @@ Public Class AltaVanTests
         Assert.False(IO.File.Exists(sample))
         Assert.True(IO.File.Exists(Path.ChangeExtension(sample, ".4e")))
         Dim mem As Byte() = Memory()
-        ' 006-008: 500 revolutions a mile, 1609344 / 500 mm, in 25 mm steps: 129
-        Assert.Equal(New Byte() {129, 129, 129}, {mem(&H18), mem(&H19), mem(&H1A)})
+        ' 006-008: 500, 520 and 510 revolutions a mile, 1609344 / 500 mm in 25 mm steps: 129, 124, 126
+        Assert.Equal(New Byte() {129, 124, 126}, {mem(&H18), mem(&H19), mem(&H1A)})
         Assert.Equal(8, mem(&H44 * 2) And 8)    ' 018 = 3: bit 3 of word 044
         ' RSC without ESC on 6X4: wheelbase 148 in = 3759 mm (word 10E), tandem 56 in = 1422 mm (111)
         Assert.Equal(New Byte() {&HE, &HAF, 5, &H8E}, {mem(&H10E * 2), mem(&H10E * 2 + 1), mem(&H111 * 2), mem(&H111 * 2 + 1)})
@@ -273,8 +273,14 @@ Public Class AltaVanTests
         ' wheelbase less half the tandem: 5080 - 711 = 4369 mm, high byte first; tandem 1422 mm
         Assert.Equal({0, 17, 1, 17}, Entries(&H10E))
         Assert.Equal({0, 5, 1, &H8E}, Entries(&H111))
-        Assert.Equal({0, 129, 1, 129}, Entries(&HC))
+        Assert.Equal({0, 129, 1, 124}, Entries(&HC))      ' 006 = 500, 007 = 520 revolutions a mile
         Assert.Empty(Entries(&H44))                        ' 018 is written for direction 3 only
         Assert.Equal({0, 1}, Entries(&HE5))               ' the entry after 018's: trailer control 2
+
+        ' A third tire size of 2 (no third axle) writes the first axle's size.
+        Load("P,008,W,2")
+        ReDim MWAddrList(75)
+        LoadAddressRules()
+        Assert.Equal({0, 129}, Entries(&HD).Take(2))
     End Sub
 End Class
