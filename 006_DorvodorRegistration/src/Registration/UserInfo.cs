@@ -76,9 +76,8 @@ namespace Dorvodor.Registration.Registration
 
             set
             {
-                // Modified reflects only the latest assignment; setting an unchanged value after a
-                // change sets it back to false, even if earlier edits are unsaved.
-                this.Modified = userInfoList["Contact"] != value;  
+                // Modified stays set once a value changes; only Load clears it.
+                this.Modified |= userInfoList["Contact"] != value;  
 
                 userInfoList["Contact"] = value;
             }
@@ -93,7 +92,7 @@ namespace Dorvodor.Registration.Registration
 
             set
             {
-                this.Modified = userInfoList["CompanyName"] != value;
+                this.Modified |= userInfoList["CompanyName"] != value;
 
                 userInfoList["CompanyName"] = value;
             }
@@ -108,7 +107,7 @@ namespace Dorvodor.Registration.Registration
 
             set
             {
-                this.Modified = userInfoList["Address1"] != value;
+                this.Modified |= userInfoList["Address1"] != value;
 
                 userInfoList["Address1"] = value;
             }
@@ -123,7 +122,7 @@ namespace Dorvodor.Registration.Registration
 
             set
             {
-                this.Modified = userInfoList["Address2"] != value;
+                this.Modified |= userInfoList["Address2"] != value;
 
                 userInfoList["Address2"] = value;
             }
@@ -138,7 +137,7 @@ namespace Dorvodor.Registration.Registration
 
             set
             {
-                this.Modified = userInfoList["City"] != value;
+                this.Modified |= userInfoList["City"] != value;
 
                 userInfoList["City"] = value;
             }
@@ -153,7 +152,7 @@ namespace Dorvodor.Registration.Registration
 
             set
             {
-                this.Modified = userInfoList["State"] != value;
+                this.Modified |= userInfoList["State"] != value;
 
                 userInfoList["State"] = value;
             }
@@ -168,7 +167,7 @@ namespace Dorvodor.Registration.Registration
 
             set
             {
-                this.Modified = userInfoList["Zip"] != value;
+                this.Modified |= userInfoList["Zip"] != value;
 
                 userInfoList["Zip"] = value;
             }
@@ -183,7 +182,7 @@ namespace Dorvodor.Registration.Registration
 
             set
             {
-                this.Modified = userInfoList["Country"] != value;
+                this.Modified |= userInfoList["Country"] != value;
 
                 userInfoList["Country"] = value;
             }
@@ -198,7 +197,7 @@ namespace Dorvodor.Registration.Registration
 
             set
             {
-                this.Modified = userInfoList["Phone1"] != value;
+                this.Modified |= userInfoList["Phone1"] != value;
 
                 userInfoList["Phone1"] = value;
             }
@@ -213,7 +212,7 @@ namespace Dorvodor.Registration.Registration
 
             set
             {
-                this.Modified = userInfoList["email"] != value;
+                this.Modified |= userInfoList["email"] != value;
 
                 userInfoList["email"] = value;
             }
