@@ -9,8 +9,7 @@ namespace Dorvodor.Registration.Gui
     internal class FormCheckForUpdates : FormRenew
     {
         /// <summary>
-        /// Set only by the online workflow; DoDialogYes branches on it, so the offline path leaves
-        /// whatever value it held before.
+        /// Set by each workflow's check; DoDialogYes branches on it.
         /// </summary>
         private UpdateResult.UpdateResultCode updateResultCode;
 
@@ -91,13 +90,15 @@ namespace Dorvodor.Registration.Gui
         {
             base.DoOfflineWorkflow();
             UpdateResult res = SoftwareUpdateAccess.Instance.CheckForUpdates(true);
+            updateResultCode = res.ResultCode;
 
-            // The install prompt shown here is replaced by the calls that follow, so the
-            // connection failure text and Try Again/Cancel buttons are what stay on screen.
+            // An update already downloaded can be installed offline; otherwise the connection
+            // failure text and Try Again/Cancel buttons stay on screen.
             if (res.ResultCode == UpdateResult.UpdateResultCode.ReadyToInstall)
             {
                 ShowTextInstructions(Strings.InstallUpdatePrompt);
                 ShowYesNoButtons();
+                return;
             }
             ShowTryAgainCancelButtons();
             ShowHTMLInstructions(HTMLBuilder.BuildConnectionFailureInstructions());

@@ -294,6 +294,40 @@ namespace Dorvodor.Registration.Gui.Tests
             Assert.Equal(refusal, updater);
             Assert.Contains(">" + refusal + "<", wizardStep);
             Assert.False(SoftwareUpdateAccess.Instance.InstallHasStarted);
+
+            // Offline, an update already downloaded is offered for install (Try Again is cancelled
+            // once it has stayed two seconds).
+            string folder = Paths.Instance.GetFolderPath(Paths.Folder.CurrentVersion);
+            Directory.CreateDirectory(folder);
+            new UpdateParameters() { Major = 2, Minor = 0, DownloadFileName = "Setup.exe" }.CreateVersionFile(folder);
+            SoftwareUpdateAccess.Instance.CheckForUpdates(true);
+            bool offered = false;
+            DateTime? tryAgainSince = null;
+            ui.OnTick = form =>
+            {
+                if (!(form is FormCheckForUpdates))
+                    return;
+                if (UiRunner.Find<Button>(form, "buttonYes").Visible
+                    && UiRunner.Find<WebBrowser>(form, "webBrowser").DocumentText.Contains("A software update is ready to install. Install it now?"))
+                {
+                    offered = true;
+                    UiRunner.Click(form, "buttonNo");
+                }
+                else if (UiRunner.Find<Button>(form, "buttonTryAgain").Visible
+                         && (tryAgainSince = tryAgainSince ?? DateTime.Now) < DateTime.Now.AddSeconds(-2))
+                {
+                    UiRunner.Click(form, "buttonCancel");
+                }
+            };
+            ui.Run(() =>
+            {
+                for (IWizardView view = new FormCheckForUpdates(null); view != null; view = view.ShowView())
+                {
+                }
+            });
+            Directory.Delete(folder, true);
+            Assert.False(RegistrationAccess.Instance.IsConnected);
+            Assert.True(offered);
         }
 
         [Fact]
