@@ -11,7 +11,8 @@
  *                             control bytes it is sent into the identifier it names
  *   fault <spn> <fmi> <status> [ext <bytes>] [freeze <bytes>]
  *                             SPN and FMI decimal. ReadAllFaults lists 4 bytes a fault (SPN low,
- *                             SPN middle, SPN high 3 bits << 5 | FMI, status), at most 17.
+ *                             SPN middle, SPN high 3 bits << 5 | FMI, status), as many as
+ *                             the buffer holds, and returns the unit's count.
  *                             ReadStatusOfDTC replies the 3 DTC bytes, status, ext (at most 8);
  *                             ReadFreezeFrame replies freeze (at most 98 bytes).
  *   pgn <pgn> <bytes>         RequestPGN reply for the J1939 parameter group
