@@ -10,6 +10,14 @@ Imports E8_PABS
 Module E8Unit
     Friend Const VendorKey As String = "HKEY_CURRENT_USER\Software\Solmeza MIRABEX\Solmeza MIRABEX PC Diagnostics\"
 
+    ''' <summary>Writes a copy of the E8 unit file with its lines changed by edit; returns the copy's path.</summary>
+    Friend Function EditedUnit(ByVal edit As Func(Of IEnumerable(Of String), IEnumerable(Of String))) As String
+        Dim unit As String = Path.Combine(Path.GetTempPath(), "e8-edited.txt")
+        Dim e8 As String = Path.Combine(Environment.GetEnvironmentVariable("LD_LIBRARY_PATH").Split(":"c)(0), "..", "units", "e8.txt")
+        File.WriteAllLines(unit, edit(File.ReadAllLines(e8)))
+        Return unit
+    End Function
+
     ''' <summary>Opens the main screen on the unit (or on a unit file given as a path) and runs body.</summary>
     Friend Function WithMain(ByVal body As Action(Of frmE8Main, UiRunner), Optional ByVal unit As String = "e8") As UiRunner
         Dim ui As New UiRunner

@@ -1,4 +1,3 @@
-Imports System.IO
 Imports E8_PABS
 
 ''' <summary>The Display and Components screens, opened from the main screen's menus.</summary>
@@ -108,16 +107,15 @@ Public Class ScreenTests
 
         ' A failed EOL status read shows no state; a failed steering angle read shows no angle, though the
         ' lateral acceleration read after it succeeds.
-        Dim e8 As String = Path.Combine(Environment.GetEnvironmentVariable("LD_LIBRARY_PATH").Split(":"c)(0), "..", "units", "e8.txt")
-        For Each failed In {({"D070", "Unable to read ESC EOL status."}), ({"D051", "Unable to read ESC measurement data."})}
-            Dim unit As String = Path.Combine(Path.GetTempPath(), "e8-esc.txt")
-            File.WriteAllLines(unit, File.ReadAllLines(e8).Where(Function(l) Not l.StartsWith("did " & failed(0) & " ")))
+        ' Each row: the identifier the unit lacks, the message, the learning state shown.
+        For Each failed In {({"D070", "Unable to read ESC EOL status.", ""}), ({"D051", "Unable to read ESC measurement data.", "Complete    "})}
+            Dim unit As String = EditedUnit(Function(lines) lines.Where(Function(l) Not l.StartsWith("did " & failed(0) & " ")))
             Assert.Equal({failed(1)}, WithMain(Sub(main, r)
                                                    main.ESCToolStripMenuItem.PerformClick()
                                                    Dim f = Open(Of frmESC)()
                                                    shown = {f.lblESCLearningState.Text, f.lblSteeringAngle.Text}
                                                End Sub, unit).Messages.ToArray())
-            Assert.Equal(If(failed(0) = "D070", {"", ""}, {"Complete    ", ""}), shown)
+            Assert.Equal({failed(2), ""}, shown)
         Next
     End Sub
 

@@ -5,10 +5,7 @@ Imports E8_PABS
 Public Class StartTests
     ''' <summary>A copy of the E8 unit file with another system configuration (F1F4).</summary>
     Private Shared Function UnitWithConfig(ByVal config As String) As String
-        Dim unit As String = Path.Combine(Path.GetTempPath(), "e8-config.txt")
-        Dim e8 As String = Path.Combine(Environment.GetEnvironmentVariable("LD_LIBRARY_PATH").Split(":"c)(0), "..", "units", "e8.txt")
-        File.WriteAllLines(unit, File.ReadAllLines(e8).Select(Function(l) If(l.StartsWith("did F1F4 "), "did F1F4 " & config, l)))
-        Return unit
+        Return EditedUnit(Function(lines) lines.Select(Function(l) If(l.StartsWith("did F1F4 "), "did F1F4 " & config, l)))
     End Function
 
     <Fact>

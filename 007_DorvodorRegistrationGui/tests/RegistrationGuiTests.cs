@@ -300,6 +300,8 @@ namespace Dorvodor.Registration.Gui.Tests
             string folder = Paths.Instance.GetFolderPath(Paths.Folder.CurrentVersion);
             Directory.CreateDirectory(folder);
             new UpdateParameters() { Major = 2, Minor = 0, DownloadFileName = "Setup.exe" }.CreateVersionFile(folder);
+            // With the service gone this check marks the product not connected, so the wizard
+            // takes its offline workflow.
             SoftwareUpdateAccess.Instance.CheckForUpdates(true);
             bool offered = false;
             DateTime? tryAgainSince = null;
